@@ -430,7 +430,7 @@ Partial Public Class Form2
                 '１、俳句印刷画面
                 LaBotan.Image = Image.FromFile(moPath & "\HaikImage\KuBo5.png")
                 LaBotan.Refresh()
-                Dim FoHai As New Form9()
+                Dim FoHai As New Form3()
                 FoHai.Show()
                 Me.Close()
 
@@ -438,7 +438,7 @@ Partial Public Class Form2
                 '２、短冊、表示画面
                 LaBotan.Image = Image.FromFile(moPath & "\HaikImage\KuBo4.png")
                 LaBotan.Refresh()
-                Dim FoTan As New Form5()
+                Dim FoTan As New Form14()
                 FoTan.Show()
                 Me.Close()
 

@@ -32,6 +32,10 @@ Module Module1
 
     Public Function FromFile(ByVal filename As String) As Image
         Dim image_ As Image
+        ' ストリームから読むので、\ で繋いだパスも MONO_IOMAP で開けます。
+        Using st As New IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
+            image_ = New Bitmap(Image.FromStream(st))
+        End Using
         Return image_
     End Function
 
@@ -40,6 +44,72 @@ Module Module1
         ' to HaDB.mdb beside the executable.
         moPath = Application.StartupPath
         strCon = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + moPath + "\HaDB.mdb;"
+    End Sub
+
+
+    ''' <summary>
+    ''' 表示の文字を HyCh = True の Te文字 の行から fo* に読み込みます。評価版 (KyCh = 0) では、最初の
+    ''' 起動日を TeSettei に記録し、３０日を過ぎると知らせて KyCh = 2 にします。
+    ''' </summary>
+    Public Sub moStartBB()
+
+        On Error Resume Next
+
+        Dim MyCn As ADODB.Connection
+        Dim MyRe As ADODB.Recordset
+
+        MyCn = New ADODB.Connection
+        MyCn.Open(strCon)
+        MyRe = New ADODB.Recordset
+
+        MyRe.Open("SELECT * FROM Te文字 ORDER BY SeNo", MyCn, 2, -1)
+
+        While Not MyRe.EOF()
+            If MyRe.Fields("HyCh").Value = True Then
+                foNamA = MyRe.Fields("NamA").Value
+                foSaA = MyRe.Fields("SizA").Value
+                foNamB = MyRe.Fields("NamB").Value
+                foSaB = MyRe.Fields("SizB").Value
+                foNamC = MyRe.Fields("NamC").Value
+                foSaC = MyRe.Fields("SizC").Value
+                foNamD = MyRe.Fields("NamD").Value
+                foSaD = MyRe.Fields("SizD").Value
+                foSaE = MyRe.Fields("SizE").Value
+                foNamN = MyRe.Fields("NamN").Value
+                foSaN = MyRe.Fields("SizN").Value
+                Exit While
+            End If
+            MyRe.MoveNext()
+        End While
+
+        MyRe.Close()
+
+        ' 評価版は、最初の起動日から３０日まで
+        If KyCh = 0 Then
+
+            MyRe.Open("SELECT * FROM TeSettei", MyCn, 2, 3)
+
+            If Not MyRe.EOF() Then
+                MyRe.MoveFirst()
+
+                If IsDBNull(MyRe.Fields("KaisiBi").Value) Then
+                    MyRe.Fields("KaisiBi").Value = Today
+                    MyRe.Update()
+                ElseIf DateDiff(DateInterval.Day, CDate(MyRe.Fields("KaisiBi").Value), Today) >= 30 Then
+                    MsgBox("　評価版の期間（３０日）が過ぎました。 製品版起動は、キーを購入して下さい。　", , " 楽し句")
+                    KyCh = 2
+                End If
+
+            End If
+
+            MyRe.Close()
+
+        End If
+
+        MyCn.Close()
+        MyRe = Nothing
+        MyCn = Nothing
+
     End Sub
 
 
