@@ -1,0 +1,119 @@
+' Test helpers: every form runs on one UI thread with a message loop; each test starts on a fresh
+' HaDB.mdb made from src/HaDB.sql beside the tests; message boxes are answered from a queue and
+' their texts kept; other modal dialogs go to DialogHandler.
+Imports System.Reflection
+Imports System.Threading
+Imports Mono.Data.Sqlite
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Ui
+    Private Host As Form
+    Private Watcher As Windows.Forms.Timer
+    Public Answers As New Queue(Of DialogResult)
+    Public Said As New List(Of String)
+    Public DialogHandler As Action(Of Form)
+
+    ' Runs job on the UI thread and passes back what it threw.
+    Public Sub Run(ByVal job As Action)
+        If Host Is Nothing Then StartHost()
+        Dim err As Exception = Nothing
+        Host.Invoke(New MethodInvoker(Sub()
+                                          Try
+                                              job()
+                                          Catch ex As Exception
+                                              err = ex
+                                          End Try
+                                      End Sub))
+        If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
+    Private Sub StartHost()
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                Host = New Form With {.ShowInTaskbar = False}
+                                Dim h = Host.Handle
+                                Watcher = New Windows.Forms.Timer With {.Interval = 50}
+                                AddHandler Watcher.Tick, AddressOf Watch
+                                Watcher.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub Watch(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Said.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            ElseIf DialogHandler IsNot Nothing Then
+                DialogHandler(f)
+            End If
+        Next
+    End Sub
+
+    ' Lets the UI thread handle what is queued (paints, timers) for about ms milliseconds.
+    Public Sub Pump(Optional ByVal ms As Integer = 200)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Now < until
+    End Sub
+
+    ' Raises an event of a control as Windows does, through its protected OnXxx method.
+    Public Sub Fire(ByVal target As Object, ByVal name As String, Optional ByVal e As EventArgs = Nothing)
+        Dim m As MethodInfo = target.GetType().GetMethods(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).First(Function(x) x.Name = "On" & name AndAlso x.GetParameters().Length = 1)
+        m.Invoke(target, New Object() {If(e, EventArgs.Empty)})
+    End Sub
+
+    Public Sub Click(ByVal target As Object)
+        Fire(target, "Click")
+    End Sub
+
+    ' A new HaDB.mdb from the schema, beside the tests (Application.StartupPath), and strCon on it.
+    Public Sub FreshDb()
+        Dim dir As String = Application.StartupPath
+        For Each n As String In {"HaDB.mdb", "NewHaDB.mdb"}
+            IO.File.Delete(IO.Path.Combine(dir, n))
+        Next
+        Exec(IO.File.ReadAllText(IO.Path.Combine(dir, "HaDB.sql")))
+        Answers.Clear()
+        Said.Clear()
+        DialogHandler = Nothing
+        moStartAA()
+    End Sub
+
+    Public Sub Exec(ByVal sql As String)
+        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(Application.StartupPath, "HaDB.mdb") & ";Version=3;"), cmd As New SqliteCommand(sql, cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ' The rows of a query, read straight from the SQLite file.
+    Public Function Rows(ByVal sql As String) As List(Of Object())
+        Dim list As New List(Of Object())
+        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(Application.StartupPath, "HaDB.mdb") & ";Version=3;"), cmd As New SqliteCommand(sql, cn)
+            cn.Open()
+            Using rd = cmd.ExecuteReader()
+                While rd.Read()
+                    Dim r(rd.FieldCount - 1) As Object
+                    rd.GetValues(r)
+                    list.Add(r)
+                End While
+            End Using
+        End Using
+        Return list
+    End Function
+
+    ' Adds a haiku row to Te俳句: ID, date (yyyy-MM-dd), season, topic, category, author IDs, text.
+    Public Sub AddHaiku(ByVal id As Integer, ByVal day As String, ByVal ks As Integer, ByVal ko As Integer, ByVal ku As Integer, ByVal sa As Integer, ByVal text As String, Optional ByVal sentaku As Boolean = False)
+        Exec(String.Format("INSERT INTO Te俳句 VALUES ({0}, '{1} 00:00:00', {2}, NULL, {3}, NULL, {4}, NULL, {5}, NULL, '{6}', {7})", id, day, ks, ko, ku, sa, text, If(sentaku, 1, 0)))
+    End Sub
+End Module
