@@ -205,7 +205,7 @@ Public Class Form1
             If Not IsDBNull(moRe.Fields("UzerNam").Value) And Not moRe.Fields("UzerNam").Value = "" Then
                 Me.Label2.Text = moRe.Fields("UzerNam").Value
             End If
-            If Not IsDBNull(moRe.Fields("MyPrinter").Value) And Not moRe.Fields("MyPrinter").Value = "" Then
+            If Not IsDBNull(moRe.Fields("MyPrinter").Value) AndAlso Not moRe.Fields("MyPrinter").Value = "" Then
                 moPrinter = moRe.Fields("MyPrinter").Value
             Else
                 ' A single space, not "", is stored when the database holds no printer.

@@ -22,9 +22,12 @@ Partial Class Form12
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents LaSetumei As Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
         Me.LaSetumei = New System.Windows.Forms.Label
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.SuspendLayout()
         '
         'LaSetumei
@@ -39,6 +42,11 @@ Partial Class Form12
         Me.LaSetumei.Size = New System.Drawing.Size(280, 56)
         Me.LaSetumei.TabIndex = 0
         Me.LaSetumei.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Timer1
+        '
+        Me.Timer1.Enabled = True
+        Me.Timer1.Interval = 100
         '
         'Form12
         '

@@ -1,5 +1,6 @@
 ''' <summary>
 ''' ヘルプの小窓。表示、又は前面に出る度に、intNo の説明を TeHelp から読んで表示します。
+''' X11 では Activate の後に Activated が来ないことがあるので、表示中は intNo の変化も見ています。
 ''' </summary>
 Public Class Form12
     Inherits System.Windows.Forms.Form
@@ -12,8 +13,15 @@ Public Class Form12
         If Me.Visible Then mySetumeiYomikomi()
     End Sub
 
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If Me.Visible And intNo <> myNo Then mySetumeiYomikomi()
+    End Sub
+
+    Private myNo As Integer
+
     Private Sub mySetumeiYomikomi()
         On Error Resume Next
+        myNo = intNo
         LaSetumei.Text = ""
         Dim Cn As New ADODB.Connection
         Cn.Open(strCon)
