@@ -150,7 +150,7 @@ Partial Public Class Form7
 			' there raises an error that is skipped.
 			With GroupBox1.Controls.Item(X) '大きさラジオボタン
 				CType(GroupBox1.Controls.Item(X), RadioButton).Checked = False
-				.Enabled = False
+				GroupBox1.Enabled = False
 			End With
 		Next X
 		ComboBox1.Text = " 文字設定表示"
@@ -382,6 +382,7 @@ Partial Public Class Form7
             RadioButton10.Checked = True
             SiyouMojiSetei(0, 1)
         End If
+        moStartBB() '表示の文字を HyCh の行から読み直す
         TextA.Focus()
     End Sub
     Private Sub RadioButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton11.Click
