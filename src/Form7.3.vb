@@ -52,7 +52,7 @@ Partial Public Class Form7
         Dim xId As Byte
 
         ' IDs are stored as Byte, so only numbers from 1 to 255 convert in CByte.
-        If (CDbl(Me.TextNo.Text) > 0) And (Me.TextBun.Text.Length > 0) Then
+        If (Val(Me.TextNo.Text) > 0) And (Me.TextBun.Text.Length > 0) Then
             xId = CByte(Me.TextNo.Text)
         Else
             Exit Sub

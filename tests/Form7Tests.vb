@@ -76,6 +76,7 @@ Public Class Form7Tests
                    Assert.Equal("6", f7.TextNo.Text)
                    f7.TextBun.Text = "梅雨"
                    Click(f7.Button1)
+                   Click(f7.Button1) ' 空の欄のまま、もう一度
                    For i = 0 To 3
                        Assert.NotSame(before(i), grids(i).DataSource)
                    Next
