@@ -111,15 +111,22 @@ Public Class Form11
         Dim myFont, myFontN As Font
         Dim intX, intY, myH As Single
         Dim intW As Integer
-        ' 用紙と余白は 1/100 インチ、書くのはポイント (1/72 インチ) で。画面の 1 ピクセルは 1/100 インチに
-        Dim myK As Single = 0.72
-        Dim myMa As New RectangleF(e.MarginBounds.X * myK, e.MarginBounds.Y * myK, e.MarginBounds.Width * myK, e.MarginBounds.Height * myK)
-        Dim myPg As New SizeF(e.PageBounds.Width * myK, e.PageBounds.Height * myK)
+        Dim myK As Single = 1
+        Dim myMa As RectangleF
+        Dim myCx, myCy As Single
 
         On Error Resume Next
 
-        ' Display (1/100 インチ) のままでは Mono (libgdiplus) の印刷で文字だけが 100/72 倍の位置に出るので、ポイントで
-        g.PageUnit = GraphicsUnit.Point
+        ' 用紙と余白は 1/100 インチ (Display)。画面の 1 ピクセルも 1/100 インチに。Mono (libgdiplus) は文字の位置だけを
+        ' PageUnit によらず装置の単位で書くので、印刷は装置 (PostScript) と同じポイント (1/72 インチ) で書きます
+        If Not PrintDocument1.PrintController.IsPreview Then
+            g.PageUnit = GraphicsUnit.Point
+            myK = 0.72
+        End If
+        myMa = New RectangleF(e.MarginBounds.X * myK, e.MarginBounds.Y * myK, e.MarginBounds.Width * myK, e.MarginBounds.Height * myK)
+        ' 用紙の中心 (余白は上下左右同じ)。Mono の PageBounds は横の用紙でも縦のままなので、MarginBounds から
+        myCx = myMa.X + myMa.Width / 2
+        myCy = myMa.Y + myMa.Height / 2
 
         If myS = 1 Then
             ' 一句を縦の一列に、右から左へ。作者は句の下に一文字あけて。用紙が一杯なら次の頁
@@ -139,22 +146,22 @@ Public Class Form11
 
         ElseIf myS = 2 Then
             ' 袋綴じ用: 横の用紙の右半分の中ほど
-            intX = myPg.Width / 2 + (myPg.Width / 2 - memoryImage.Width * myK) / 2
-            intY = (myPg.Height - memoryImage.Height * myK) / 2
+            intX = myCx + (myCx - memoryImage.Width * myK) / 2
+            intY = myCy - memoryImage.Height * myK / 2
             g.DrawImage(memoryImage, intX, intY, memoryImage.Width * myK, memoryImage.Height * myK)
 
         ElseIf myS = 3 Then
             ' 一覧用: 縦の用紙の上
-            intX = (myPg.Width - memoryImage.Width * myK) / 2
+            intX = myCx - memoryImage.Width * myK / 2
             g.DrawImage(memoryImage, intX, myMa.Top, memoryImage.Width * myK, memoryImage.Height * myK)
 
         ElseIf myS = 4 Then
-            ' Form14 の Panel1 (760 x 574) と同じ並び: PictureBox1 から 5 を右から左へ、一枚に五句
+            ' Form14 の Panel1 (760 x 574、中心 380, 287 を用紙の中心に) と同じ並び: PictureBox1 から 5 を右から左へ、一枚に五句
             myFont = New Font(foNamA, foSaA)
             myFontN = New Font(foNamD, foSaE)
             For intW = 0 To 4
-                intX = (myPg.Width - 760 * myK) / 2 + (624 - intW * 142) * myK
-                intY = (myPg.Height - 574 * myK) / 2 + 30 * myK
+                intX = myCx + (624 - 380 - intW * 142) * myK
+                intY = myCy + (30 - 287) * myK
                 If Not myIm(intW) Is Nothing Then
                     g.DrawImage(myIm(intW), intX, intY, 86 * myK, 514 * myK)
                 End If
