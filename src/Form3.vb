@@ -46,6 +46,8 @@ Public Class Form3
 
         'データセットをセットする
         DataGrid1.SetDataBinding(aDSET1, "Te俳句印刷")
+        ' 一覧なので新しい行は作らせません (Mono の DataGrid は、空の一覧に入ると新しい行を編集しようとして落ちます)
+        CType(CType(DataGrid1.BindingContext(aDSET1, "Te俳句印刷"), CurrencyManager).List, DataView).AllowNew = False
         LaKusu.Text = i
     End Sub
 

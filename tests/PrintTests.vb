@@ -108,6 +108,7 @@ Public Class PrintTests
                    Click(f3.Button1)
                    Assert.Equal("0", f3.LaKusu.Text)
                    Assert.Equal(0, CType(f3.DataGrid1.DataSource, DataSet).Tables(0).Rows.Count)
+                   Fire(f3.DataGrid1, "Enter") ' the empty list takes the focus without falling over
                    Assert.All(Said, Sub(s) Assert.Contains("印刷の為にした記録を削除します", s))
                    f3.Close()
                End Sub)
