@@ -251,7 +251,7 @@ Public Class Form10
                         ' opened, the old picture stays while LaImNameA already shows the new
                         ' path.
                         LaImNameA.Text = CStr(myRC.Fields("SyaPath").Value)
-                        PictureBox1.Image = System.Drawing.Image.FromFile(CStr(myRC.Fields("SyaPath").Value))
+                        PictureBox1.Image = FromFile(CStr(myRC.Fields("SyaPath").Value))
                     End If
                     PictureBox1.Left = CInt(myRC.Fields("SyaLe").Value)
                     PictureBox1.Top = CInt(myRC.Fields("SyaTo").Value)
@@ -285,7 +285,7 @@ Public Class Form10
                     Label1.Height = CInt(myRC.Fields("BuHigt").Value)
                     If Not IsDBNull(myRC.Fields("SyaPath").Value) Then
                         LaImNameB.Text = CStr(myRC.Fields("SyaPath").Value)
-                        PictureBox2.Image = System.Drawing.Image.FromFile(CStr(myRC.Fields("SyaPath").Value))
+                        PictureBox2.Image = FromFile(CStr(myRC.Fields("SyaPath").Value))
                     End If
                     PictureBox2.Left = CInt(myRC.Fields("SyaLe").Value)
                     PictureBox2.Top = CInt(myRC.Fields("SyaTo").Value)
@@ -620,10 +620,10 @@ Public Class Form10
                         ' It is case-sensitive, and only lowercase extensions pass.
                         If (System.IO.Path.GetExtension(.FileName) = ".bmp") Or (System.IO.Path.GetExtension(.FileName) = ".png") Or (System.IO.Path.GetExtension(.FileName) = ".jpg") Or (System.IO.Path.GetExtension(.FileName) = ".jpeg") Or (System.IO.Path.GetExtension(.FileName) = ".jif") Then
                             If RadioButton1.Checked = True Then
-                                PictureBox2.Image = System.Drawing.Image.FromFile(.FileName)
+                                PictureBox2.Image = FromFile(.FileName)
                                 LaImNameB.Text = .FileName
                             Else
-                                PictureBox1.Image = System.Drawing.Image.FromFile(.FileName)
+                                PictureBox1.Image = FromFile(.FileName)
                                 LaImNameA.Text = .FileName
                             End If
                         Else
@@ -802,7 +802,7 @@ Public Class Form10
                 ' paired with its thumbnail.
                 CType(Panel5.Controls(CInt(myChuranesu)), System.Windows.Forms.Control).Text = myFI
 
-                myImag = System.Drawing.Image.FromFile(myFI)
+                myImag = FromFile(myFI)
                 myHe = myImag.Height
                 myWa = myImag.Width
                 myPictureBox = CType(Panel4.Controls(CInt(myChuranesu)), PictureBox)

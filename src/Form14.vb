@@ -260,7 +260,7 @@ Partial Class Form14
                 imX = Panel1.Controls(intW)
                 ' If a stored file cannot be loaded, On Error Resume Next leaves the designer
                 ' image on that strip.
-                imX.Image = Image.FromFile(rsX.Fields("ImNam").Value)
+                imX.Image = FromFile(rsX.Fields("ImNam").Value)
                 Panel3.Controls(intW).Text = rsX.Fields("ImNam").Value
             End If
 
@@ -304,12 +304,8 @@ Partial Class Form14
 
     Private Sub RadioButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
         TextA.Focus()
-        ' AutoCheck is off, so this handler toggles the check itself. It then returns to page 1.
-        If RadioButton1.Checked = True Then
-            RadioButton1.Checked = False
-        Else
-            RadioButton1.Checked = True
-        End If
+        ' Mono's RadioButton switches its own check on a click even with AutoCheck off, so the check
+        ' is not switched here. It then returns to page 1.
         ScrSW = 0
         Panel1.Refresh()
         Call TanzakuHaikuHyouji()
@@ -340,7 +336,7 @@ Partial Class Form14
                 Or System.IO.Path.GetExtension(.FileName) = ".jpeg" _
                 Or System.IO.Path.GetExtension(.FileName) = ".jif" Then
                     imX = Panel1.Controls(Z)
-                    imX.Image = Image.FromFile(.FileName)
+                    imX.Image = FromFile(.FileName)
                     laX = Panel3.Controls(Z)
                     ' The label keeps the path that PrintButton_Click saves.
                     laX.Text = .FileName
