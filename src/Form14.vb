@@ -304,8 +304,12 @@ Partial Class Form14
 
     Private Sub RadioButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
         TextA.Focus()
-        ' Mono's RadioButton switches its own check on a click even with AutoCheck off, so the check
-        ' is not switched here. It then returns to page 1.
+        ' AutoCheck is off, so this handler toggles the check itself. It then returns to page 1.
+        If RadioButton1.Checked = True Then
+            RadioButton1.Checked = False
+        Else
+            RadioButton1.Checked = True
+        End If
         ScrSW = 0
         Panel1.Refresh()
         Call TanzakuHaikuHyouji()

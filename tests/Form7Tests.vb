@@ -47,13 +47,6 @@ Public Class Form7Tests
         Ui.DialogHandler = Nothing
     End Sub
 
-    ' Mono's RadioButton.OnClick flips Checked even with AutoCheck off; Windows leaves it to the handler,
-    ' and RadioButton10/11's handlers read it as Windows leaves it. Their Click is raised here as on Windows.
-    Private Shared Sub WinClick(ByVal c As Control)
-        Dim key As Object = GetType(Control).GetField("ClickEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim list = CType(GetType(System.ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(c), System.ComponentModel.EventHandlerList)
-        CType(list(key), EventHandler)(c, EventArgs.Empty)
-    End Sub
 
     Private Shared Function Labels(ByVal f7 As Form7) As String
         Return String.Join(",", {f7.LaFont1, f7.LaFont2, f7.LaFont3, f7.LaFont4, f7.LaFont5, f7.LaSiz1, f7.LaSiz2, f7.LaSiz3, f7.LaSiz4, f7.LaSiz5}.Select(Function(l) l.Text))

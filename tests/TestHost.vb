@@ -72,6 +72,14 @@ Public Module Ui
         m.Invoke(target, New Object() {If(e, EventArgs.Empty)})
     End Sub
 
+    ' Mono's RadioButton.OnClick flips Checked even with AutoCheck off; Windows leaves it to the handler,
+    ' and the program's handlers read it as Windows leaves it. Their Click is raised here as on Windows.
+    Public Sub WinClick(ByVal c As Control)
+        Dim key As Object = GetType(Control).GetField("ClickEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim list = CType(GetType(System.ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(c), System.ComponentModel.EventHandlerList)
+        CType(list(key), EventHandler)(c, EventArgs.Empty)
+    End Sub
+
     Public Sub Click(ByVal target As Object)
         Fire(target, "Click")
     End Sub
