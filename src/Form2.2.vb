@@ -366,7 +366,7 @@ Partial Public Class Form2
 
     '-------------ロード------------------------
 
-    Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         On Error Resume Next
 
@@ -375,7 +375,7 @@ Partial Public Class Form2
         ' The form stays hidden while the grids load and the next ID is computed.
         Me.Top = 1
 
-        LaBotan.Image = Image.FromFile(moPath & "\HaikImage\KuBo1.png")
+        LaBotan.Image = FromFile(moPath & "\HaikImage\KuBo1.png")
         LaBotan.Text = "　　　　　　　 修正 表示 選択　　　　    句 編 集 印 刷　　　　     印 刷 用 選 択　　　　　  句 短 冊 表 示　　　　　　  登 録 修 正"
 
         DtGridHaiku()
@@ -409,7 +409,7 @@ Partial Public Class Form2
 
     '句の編集、画面の選択 
 
-    Private Sub LaBotan_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub LaBotan_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LaBotan.MouseDown
 
         On Error Resume Next
 
@@ -428,7 +428,7 @@ Partial Public Class Form2
 
             If x > 68 And x < 215 Then
                 '１、俳句印刷画面
-                LaBotan.Image = Image.FromFile(moPath & "\HaikImage\KuBo5.png")
+                LaBotan.Image = FromFile(moPath & "\HaikImage\KuBo5.png")
                 LaBotan.Refresh()
                 Dim FoHai As New Form3()
                 FoHai.Show()
@@ -436,7 +436,7 @@ Partial Public Class Form2
 
             ElseIf x > 238 And x < 387 Then
                 '２、短冊、表示画面
-                LaBotan.Image = Image.FromFile(moPath & "\HaikImage\KuBo4.png")
+                LaBotan.Image = FromFile(moPath & "\HaikImage\KuBo4.png")
                 LaBotan.Refresh()
                 Dim FoTan As New Form14()
                 FoTan.Show()
@@ -444,7 +444,7 @@ Partial Public Class Form2
 
             ElseIf x > 409 And x < 558 Then
                 '３、選択印刷準備画面
-                LaBotan.Image = Image.FromFile(moPath & "\HaikImage\KuBo3.png")
+                LaBotan.Image = FromFile(moPath & "\HaikImage\KuBo3.png")
                 LaBotan.Refresh()
                 Dim FoSen As New Form4()
                 FoSen.Show()
@@ -452,7 +452,7 @@ Partial Public Class Form2
 
             ElseIf x > 579 And x < 728 Then
                 '４、句の印刷準備画面
-                LaBotan.Image = Image.FromFile(moPath & "\HaikImage\KuBo2.png")
+                LaBotan.Image = FromFile(moPath & "\HaikImage\KuBo2.png")
                 LaBotan.Refresh()
                 Dim FoIn As New Form3()
                 FoIn.Show()
@@ -460,12 +460,12 @@ Partial Public Class Form2
 
             ElseIf x > 749 And x < 898 Then
                 '５、句の編集準備画面
-                LaBotan.Image = Image.FromFile(moPath & "\HaikImage\KuBo1.png")
+                LaBotan.Image = FromFile(moPath & "\HaikImage\KuBo1.png")
                 LaBotan.Refresh()
 
             ElseIf x > 939 And x < 972 Then
                 '６、画面の終了
-                LaBotan.Image = Image.FromFile(moPath & "\HaikImage\KuBo0.png")
+                LaBotan.Image = FromFile(moPath & "\HaikImage\KuBo0.png")
                 LaBotan.Refresh()
                 Me.Close()
             End If
@@ -480,7 +480,7 @@ Partial Public Class Form2
     End Sub
 
     ' F12   F10   F8 
-    Private Sub Form2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         Select Case e.KeyCode
             Case Keys.Enter
@@ -501,13 +501,13 @@ Partial Public Class Form2
     End Sub
 
     ' ヘルプ機能を停止、その時抜ける
-    Private Sub Form2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter
         Me.Activate()
         myAnClos()
     End Sub
 
     ' 日付のセットアップ
-    Private Sub TeHizuke_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TeHizuke_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TeHizuke.LostFocus
         If IsDate(TeHizuke.Text) Then
             ' The date is rewritten in long format; HaikuTouroku later reads it back with CDate.
             TeHizuke.Text = FormatDateTime(CDate(TeHizuke.Text), DateFormat.LongDate)
@@ -515,22 +515,22 @@ Partial Public Class Form2
     End Sub
 
 
-    Private Sub TextBox1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.LostFocus
         IDKensaku(1)
     End Sub
-    Private Sub TextBox2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.LostFocus
         IDKensaku(2)
     End Sub
-    Private Sub TextBox3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.LostFocus
         IDKensaku(3)
     End Sub
-    Private Sub TextBox4_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox4_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox4.LostFocus
         IDKensaku(4)
     End Sub
 
     '句作成の登録 
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         If TeMoji.Text.Length > 0 Then
 
@@ -550,14 +550,14 @@ Partial Public Class Form2
 
     '句作成の準備 
 
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         SinkiCuria()
         TextA.Focus()
     End Sub
 
     '句の削除
-    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         HaikuSakujo()
         TextA.Focus()
@@ -565,7 +565,7 @@ Partial Public Class Form2
 
     ' 俳句の検索取り消し
 
-    Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         Dim l As Byte
         For l = 0 To 3
@@ -580,7 +580,7 @@ Partial Public Class Form2
 
     '表示の一括準備 
 
-    Private Sub Button5_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
 
         DtGridHaikuBB()
         TextA.Focus()
@@ -588,7 +588,7 @@ Partial Public Class Form2
     End Sub
 
     ' 句の操作 選択による、子画面から
-    Private Sub DataGrid1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub DataGrid1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGrid1.MouseUp
 
         On Error Resume Next
 
@@ -683,7 +683,7 @@ Partial Public Class Form2
 
     ' HELPのアニメーション
 
-    Private Sub TeHizuke_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TeHizuke_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TeHizuke.MouseEnter
 
         intHo = 200
         intBa = 420
@@ -691,7 +691,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Private Sub Panel2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Panel2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel2.MouseEnter
 
         intHo = 360
         intBa = 250
@@ -707,7 +707,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Private Sub DataGrid1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DataGrid1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.MouseEnter
 
         intHo = 316
         intBa = 250
@@ -715,7 +715,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Private Sub Button1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.MouseEnter
 
         intHo = 560
         intBa = 420
@@ -731,7 +731,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Private Sub Button4_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button4_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.MouseEnter
 
         intHo = 650
         intBa = 375
@@ -748,7 +748,7 @@ Partial Public Class Form2
     End Sub
 
 
-    Private Sub LaBotan_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LaBotan_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles LaBotan.MouseEnter
 
         intHo = 340
         intBa = 50
@@ -756,7 +756,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Private Sub Label20_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label20_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label20.MouseEnter
         myAnClos()
     End Sub
 
