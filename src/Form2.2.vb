@@ -351,8 +351,9 @@ Partial Public Class Form2
 
         Else
 
-            ' Empty table: the first haiku gets ID 1.
+            ' Empty table: the first haiku gets ID 1, and LaNoB 0 makes HaikuTouroku add it.
             LaNoA.Text = 1
+            LaNoB.Text = 0
 
         End If
 
