@@ -51,46 +51,7 @@ Friend Module CoverHelp
     Public Sub NoThumb(ByVal item As Object)
     End Sub
 
-    Public Sub AnswerFont(ByVal dlg As FontDialog, ByVal name As String, ByVal size As String)
-        DialogHandler = Sub(d As Form)
-            For Each p In {("fontListBox", name), ("fontsizeListBox", size)}
-                Dim lb = Field(Of ListBox)(dlg, p.Item1)
-                lb.SelectedIndex = lb.FindStringExact(p.Item2)
-            Next
-            Field(Of Button)(dlg, "okButton").PerformClick()
-        End Sub
-    End Sub
 
-    Private Function Field(Of T)(ByVal o As Object, ByVal name As String) As T
-        Dim ty = o.GetType()
-        Do While ty.GetField(name, Fl) Is Nothing
-            ty = ty.BaseType
-        Loop
-        Return CType(ty.GetField(name, Fl).GetValue(o), T)
-    End Function
-
-    Public Function Tool(ByVal exe As String, ByVal args As String) As String
-        Dim p = Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s
-    End Function
-
-    Public Function Pdfs() As String()
-        Return IO.Directory.GetFiles(Environment.GetEnvironmentVariable("HOME") & "/PDF", "*.pdf")
-    End Function
-
-    ' A PDF printed since before that passes mine (others may print meanwhile).
-    Public Function NewPdf(ByVal before As String(), ByVal mine As Func(Of String, Boolean)) As String
-        Dim until As Date = Now.AddSeconds(60)
-        Do
-            Thread.Sleep(500)
-            For Each f In Pdfs().Except(before)
-                If Tool("pdfinfo", """" & f & """").Contains("Pages:") AndAlso mine(f) Then Return f
-            Next
-        Loop While Now < until
-        Throw New Exception("no PDF printed")
-    End Function
 
     Private Function Down(ByVal x As Integer, ByVal y As Integer) As MouseEventArgs
         Return New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
@@ -270,7 +231,7 @@ Public Class Form10Tests
 
     <Fact>
     Public Sub PrintCapturesThePageAndForm11PrintsIt()
-        Dim before = Pdfs()
+        Dim before = PdfFiles()
         Test10(Sub(f)
             ' with help on, the hint over the print buttons must go before the capture
             Fire(f.Panel2, "MouseEnter")
@@ -368,7 +329,7 @@ Public Class Form14Tests
 
     <Fact>
     Public Sub PrintKeepsTheStripsInTeMemoAndForm11PrintsTheSelectedHaiku()
-        Dim before = Pdfs()
+        Dim before = PdfFiles()
         Test14(5, Sub(f)
             Click(f.Button1)
             AnswerFile(f.OpenFileDialog1, "tanzaku1.png")

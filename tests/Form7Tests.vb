@@ -28,21 +28,11 @@ Public Class Form7Tests
         Fire(g, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 40, y, 0))
     End Sub
 
-    Private Shared Function Fd(Of T)(ByVal d As FontDialog, ByVal name As String) As T
-        Return CType(GetType(FontDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), T)
-    End Function
 
-    ' Answers Mono's font dialog as a user does: picks the family and the size in its lists, then OK.
-    ' The sizes the dialog offered are kept in offered.
+    ' Opens the font dialog through radio and answers it with family and size; the sizes the dialog
+    ' offered are kept in offered.
     Private Shared Sub PickFont(ByVal f7 As Form7, ByVal radio As RadioButton, ByVal family As String, ByVal size As String, Optional ByVal offered As List(Of String) = Nothing)
-        Ui.DialogHandler = Sub(f)
-                               Dim names = Fd(Of ListBox)(f7.FontDialog1, "fontListBox")
-                               Dim sizes = Fd(Of ListBox)(f7.FontDialog1, "fontsizeListBox")
-                               If offered IsNot Nothing Then offered.Add(sizes.Items(0) & "-" & sizes.Items(sizes.Items.Count - 1))
-                               names.SelectedIndex = names.FindStringExact(family)
-                               sizes.SelectedIndex = sizes.FindStringExact(size)
-                               Fd(Of Button)(f7.FontDialog1, "okButton").PerformClick()
-                           End Sub
+        AnswerFont(f7.FontDialog1, family, size, offered)
         Click(radio)
         Ui.DialogHandler = Nothing
     End Sub

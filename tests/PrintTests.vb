@@ -4,19 +4,6 @@ Imports System.Text.RegularExpressions
 ' printer stand-in and read back from the PDF (text by position, or pixels).
 Public Class PrintTests
 
-    Private Shared ReadOnly PdfDir As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-
-    Private Shared Function Tool(ByVal exe As String, ByVal args As String) As String
-        Dim p = Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s
-    End Function
-
-    Private Shared Function PdfFiles() As String()
-        Return If(IO.Directory.Exists(PdfDir), IO.Directory.GetFiles(PdfDir, "*.pdf"), New String() {})
-    End Function
-
     ' The columns of page n, right to left, each read top to bottom (words grouped by x).
     Private Shared Function Columns(ByVal pdf As String, Optional ByVal n As Integer = 1) As List(Of String)
         Dim words = Regex.Matches(Tool("pdftotext", String.Format("-bbox -f {0} -l {0} ""{1}"" -", n, pdf)), "xMin=""([\d.]+)"" yMin=""([\d.]+)""[^>]*>([^<]*)<").Cast(Of Match)().
@@ -38,18 +25,6 @@ Public Class PrintTests
         Using st As New IO.FileStream(png & ".png", IO.FileMode.Open)
             Return New Bitmap(st)
         End Using
-    End Function
-
-    ' Waits for a PDF that was not there before and passes mine (other printers may print meanwhile).
-    Private Shared Function NewPdf(ByVal before As String(), ByVal mine As Func(Of String, Boolean)) As String
-        Dim until As Date = Now.AddSeconds(60)
-        Do
-            Threading.Thread.Sleep(500)
-            For Each f In PdfFiles().Except(before)
-                If Tool("pdfinfo", """" & f & """").Contains("Pages:") AndAlso mine(f) Then Return f
-            Next
-        Loop While Now < until
-        Throw New Exception("no PDF printed")
     End Function
 
     Private Shared Function Open(Of T As Form)() As T

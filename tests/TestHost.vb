@@ -57,6 +57,29 @@ Public Module Ui
         Next
     End Sub
 
+    ' A private field of o, declared in its class or a base class.
+    Public Function Field(Of T)(ByVal o As Object, ByVal name As String) As T
+        Dim ty = o.GetType()
+        Do While ty.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+            ty = ty.BaseType
+        Loop
+        Return CType(ty.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o), T)
+    End Function
+
+    ' Answers Mono's font dialog dlg as a user does: picks the family and the size in its lists, then
+    ' OK. The range of sizes it offered goes into offered, when given.
+    Public Sub AnswerFont(ByVal dlg As FontDialog, ByVal name As String, ByVal size As String, Optional ByVal offered As List(Of String) = Nothing)
+        DialogHandler = Sub(d As Form)
+                            Dim sizes = Field(Of ListBox)(dlg, "fontsizeListBox")
+                            If offered IsNot Nothing Then offered.Add(sizes.Items(0) & "-" & sizes.Items(sizes.Items.Count - 1))
+                            For Each p In {("fontListBox", name), ("fontsizeListBox", size)}
+                                Dim lb = Field(Of ListBox)(dlg, p.Item1)
+                                lb.SelectedIndex = lb.FindStringExact(p.Item2)
+                            Next
+                            Field(Of Button)(dlg, "okButton").PerformClick()
+                        End Sub
+    End Sub
+
     ' Lets the UI thread handle what is queued (paints, timers) for about ms milliseconds.
     Public Sub Pump(Optional ByVal ms As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(ms)
@@ -124,4 +147,30 @@ Public Module Ui
     Public Sub AddHaiku(ByVal id As Integer, ByVal day As String, ByVal ks As Integer, ByVal ko As Integer, ByVal ku As Integer, ByVal sa As Integer, ByVal text As String, Optional ByVal sentaku As Boolean = False)
         Exec(String.Format("INSERT INTO Te俳句 VALUES ({0}, '{1} 00:00:00', {2}, NULL, {3}, NULL, {4}, NULL, {5}, NULL, '{6}', {7})", id, day, ks, ko, ku, sa, text, If(sentaku, 1, 0)))
     End Sub
+
+    ' Printed pages of the printer stand-in: the PDF files of cups-pdf, read with poppler's tools.
+    Private ReadOnly PdfDir As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+
+    Public Function Tool(ByVal exe As String, ByVal args As String) As String
+        Dim p = Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s
+    End Function
+
+    Public Function PdfFiles() As String()
+        Return If(IO.Directory.Exists(PdfDir), IO.Directory.GetFiles(PdfDir, "*.pdf"), New String() {})
+    End Function
+
+    ' Waits for a PDF that was not there before and passes mine (other printers may print meanwhile).
+    Public Function NewPdf(ByVal before As String(), ByVal mine As Func(Of String, Boolean)) As String
+        Dim until As Date = Now.AddSeconds(60)
+        Do
+            Thread.Sleep(500)
+            For Each f In PdfFiles().Except(before)
+                If Tool("pdfinfo", """" & f & """").Contains("Pages:") AndAlso mine(f) Then Return f
+            Next
+        Loop While Now < until
+        Throw New Exception("no PDF printed")
+    End Function
 End Module
