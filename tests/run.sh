@@ -6,5 +6,5 @@ top="$(cd "$(dirname "$0")/.." && pwd)"
 dotnet build "$top/tests/haikuPK.Tests.vbproj" -nologo -v q
 sh "$top/stubs/printer.sh" >/dev/null
 cd "$top/tests/bin/Debug/net48"
-PATH="$top/stubs/bin:$PATH" FONTCONFIG_FILE="$top/stubs/fonts.conf" MONO_IOMAP=all MONO_MWF_SCALING=disable \
+FONTCONFIG_FILE="$top/stubs/fonts.conf" MONO_IOMAP=all MONO_MWF_SCALING=disable \
     xvfb-run -a -s "-screen 0 1024x768x24" mono xunit.console.exe haikuPK.Tests.dll -noappdomain -parallel none "$@"
