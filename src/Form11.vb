@@ -6,8 +6,9 @@ Imports System.Drawing.Printing
 ''' </summary>
 Public Class Form11
 
-    ' moSW は他の画面でも使われるので、開いた時の値を持っておきます。
-    Dim myS As Byte
+    ' moSW, intHo, intBa, intNo, moP は他の画面でも使われるので、開いた時の値を持っておきます。
+    Dim myS, myP As Byte
+    Dim myHo, myBa, myNoS As Integer
     Dim myKu As New ArrayList
     Dim mySa As New ArrayList
     Dim myIm(4) As Image
@@ -39,6 +40,10 @@ Public Class Form11
         On Error Resume Next
 
         myS = moSW
+        myHo = intHo
+        myBa = intBa
+        myNoS = intNo
+        myP = moP
         PrintDocument1.PrinterSettings.PrinterName = moPrinter
 
         cnX = New ADODB.Connection()
@@ -166,8 +171,8 @@ Public Class Form11
                     g.DrawImage(myIm(intW), intX, intY, 86 * myK, 514 * myK)
                 End If
                 If myNo < myKu.Count Then
-                    DrawVerticalString(g, myKu(myNo), myFont, intX + intHo * myK, intY + intBa * myK)
-                    If intNo = 1 Then
+                    DrawVerticalString(g, myKu(myNo), myFont, intX + myHo * myK, intY + myBa * myK)
+                    If myNoS = 1 Then
                         DrawVerticalString(g, mySa(myNo), myFontN, intX + 4 * myK, intY + 400 * myK)
                     End If
                     myNo = myNo + 1
@@ -176,7 +181,7 @@ Public Class Form11
             myFont.Dispose()
             myFontN.Dispose()
             myPa = myPa + 1
-            e.HasMorePages = myPa < moP
+            e.HasMorePages = myPa < myP
         End If
     End Sub
 

@@ -330,7 +330,7 @@ Public Class Form14Tests
     <Fact>
     Public Sub PrintKeepsTheStripsInTeMemoAndForm11PrintsTheSelectedHaiku()
         Dim before = PdfFiles()
-        Test14(5, Sub(f)
+        Test14(7, Sub(f)
             Click(f.Button1)
             AnswerFile(f.OpenFileDialog1, "tanzaku1.png")
             Click(f.PictureBox1)
@@ -340,9 +340,13 @@ Public Class Form14Tests
             moPrinter = "PDF"
             Click(f.PrintButton)
             Assert.Equal({Application.StartupPath & "\Tanzaku\tanzaku1.png", "", "", "", ""}, Rows("SELECT ImNam FROM TeMemo ORDER BY SeNo").Select(Function(r) r(0)))
-            Assert.Equal({4, 1, 1, 28, 20}, {CInt(moSW), CInt(moP), intNo, intHo, intBa})
+            Assert.Equal({4, 2, 1, 28, 20}, {CInt(moSW), CInt(moP), intNo, intHo, intBa})
             Dim f11 = Application.OpenForms.OfType(Of Form11).Single()
             Pump(500)
+            ' the pointer passes over Form1 (help on) and Form10 before 印刷: Form11 keeps what it opened with
+            Fire(Application.OpenForms.OfType(Of Form1).Single().PictureBox1, "MouseEnter")
+            Assert.Equal(102, intNo)
+            intHo = 430 : intBa = 100 : moP = 0
             Click(f11.PrintButton)
             f11.Close()
             WinClick(f.RadioButton1)
@@ -351,6 +355,7 @@ Public Class Form14Tests
         End Sub)
         Dim text = Function(p As String) Regex.Replace(Tool("pdftotext", "-raw """ & p & """ -"), "\s", "")
         Dim pdf = NewPdf(before, Function(p) text(p).Contains("短冊"))
-        Assert.Equal(String.Concat(Enumerable.Range(1, 5).Select(Function(i) "短冊の句" & i & "人" & i)), text(pdf))
+        Assert.Equal(String.Concat(Enumerable.Range(1, 7).Select(Function(i) "短冊の句" & i & "人" & i)), text(pdf))
+        Assert.Matches("Pages:\s+2\s", Tool("pdfinfo", """" & pdf & """"))
     End Sub
 End Class
