@@ -231,7 +231,8 @@ Public Class Form10
         ' the PictureBox2 geometry. Text rows store no height because a single-line TextBox takes
         ' its height from its font. Label rows store no text because the labels are painted from
         ' TextBox1 to 3.
-        If myRC.EOF = False Then
+        If myRC.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             myRC.MoveFirst()
             Do While Not myRC.EOF
                 If myRC.Fields("SeNo").Value = 1 Then
@@ -341,7 +342,8 @@ Public Class Form10
             myRC = New ADODB.Recordset
             myRC.Open(myStr, myData, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
-            If myRC.EOF = False Then
+            If myRC.EOF Then ' 開けなかったときも、ここで抜けます
+            Else
                 myRC.MoveFirst()
                 Do While Not myRC.EOF
                     If myRC.Fields("SeNo").Value = 1 Then
@@ -440,15 +442,18 @@ Public Class Form10
             ' Copies every row of Te表紙Copy into the emptied Te表紙 by field position. Both tables
             ' must therefore have the same columns in the same order, and fields beyond Te表紙's
             ' count are ignored.
-            Do While Not myRCCopy.EOF
+            If myRCCopy.EOF Then ' 開けなかったときも、ここで抜けます
+            Else
+                Do While Not myRCCopy.EOF
 
-                myRC.AddNew()
-                For myCnt = 0 To myMax
-                    myRC.Fields(myCnt).Value = myRCCopy.Fields(myCnt).Value
-                Next
-                myRC.Update()
-                myRCCopy.MoveNext()
-            Loop
+                    myRC.AddNew()
+                    For myCnt = 0 To myMax
+                        myRC.Fields(myCnt).Value = myRCCopy.Fields(myCnt).Value
+                    Next
+                    myRC.Update()
+                    myRCCopy.MoveNext()
+                Loop
+            End If
             myRCCopy.Close()
             myRCCopy = Nothing
             myRC.Close()

@@ -67,13 +67,16 @@ Public Class Form11
 
             ' 印刷するのは Ch の付いた句、JuNo の順
             rsX.Open("SELECT * FROM Te俳句印刷 ORDER BY JuNo", cnX, 2, -1)
-            Do Until rsX.EOF
-                If rsX.Fields("Ch").Value = True Then
-                    myKu.Add(IIf(IsDBNull(rsX.Fields("俳句").Value), "", rsX.Fields("俳句").Value))
-                    mySa.Add(IIf(IsDBNull(rsX.Fields("作者").Value), "", rsX.Fields("作者").Value))
-                End If
-                rsX.MoveNext()
-            Loop
+            If rsX.EOF Then ' 開けなかったときも、ここで抜けます
+            Else
+                Do Until rsX.EOF
+                    If rsX.Fields("Ch").Value = True Then
+                        myKu.Add(IIf(IsDBNull(rsX.Fields("俳句").Value), "", rsX.Fields("俳句").Value))
+                        mySa.Add(IIf(IsDBNull(rsX.Fields("作者").Value), "", rsX.Fields("作者").Value))
+                    End If
+                    rsX.MoveNext()
+                Loop
+            End If
             rsX.Close()
 
         ElseIf myS = 4 Then
@@ -88,11 +91,14 @@ Public Class Form11
             rsX.Close()
 
             rsX.Open("SELECT * FROM Te俳句 WHERE 選択 = True ORDER BY 俳句ID", cnX, 2, -1)
-            Do Until rsX.EOF
-                myKu.Add(IIf(IsDBNull(rsX.Fields("俳句").Value), "", rsX.Fields("俳句").Value))
-                mySa.Add(IIf(IsDBNull(rsX.Fields("作者").Value), "", rsX.Fields("作者").Value))
-                rsX.MoveNext()
-            Loop
+            If rsX.EOF Then ' 開けなかったときも、ここで抜けます
+            Else
+                Do Until rsX.EOF
+                    myKu.Add(IIf(IsDBNull(rsX.Fields("俳句").Value), "", rsX.Fields("俳句").Value))
+                    mySa.Add(IIf(IsDBNull(rsX.Fields("作者").Value), "", rsX.Fields("作者").Value))
+                    rsX.MoveNext()
+                Loop
+            End If
             rsX.Close()
         End If
 

@@ -108,7 +108,8 @@ Partial Class Form14
         i = 0
         intZ = 0
 
-        If rsX.EOF = False Then
+        If rsX.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             rsX.MoveFirst()
 
             If inS > 0 Then

@@ -188,7 +188,8 @@ Partial Public Class Form2
             ' become 1,2,3.
             SQL = "SELECT * FROM Te俳句 ORDER BY 俳句ID"
             Rs.Open(SQL, Cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-            If Not Rs.EOF Then
+            If Rs.EOF Then ' 開けなかったときも、ここで抜けます
+            Else
                 Rs.MoveFirst()
                 Dim k As Integer = 0
                 Do Until Rs.EOF

@@ -33,12 +33,15 @@ Public Class Form3
         Dim sqlRST As String = "SELECT * FROM Te俳句印刷 ORDER BY JuNo"
         adoRST.Open(sqlRST, aCONNECTION, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockUnspecified)
         Dim i As Integer = 0
-        Do Until adoRST.EOF
-            ' 印刷 (Ch) は ○ で
-            aDTBLE1.Rows.Add(New Object() {adoRST.Fields("JuNo").Value, adoRST.Fields("俳句").Value, adoRST.Fields("作者").Value, IIf(adoRST.Fields("Ch").Value = True, "○", "")})
-            i = i + 1
-            adoRST.MoveNext()
-        Loop
+        If adoRST.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
+            Do Until adoRST.EOF
+                ' 印刷 (Ch) は ○ で
+                aDTBLE1.Rows.Add(New Object() {adoRST.Fields("JuNo").Value, adoRST.Fields("俳句").Value, adoRST.Fields("作者").Value, IIf(adoRST.Fields("Ch").Value = True, "○", "")})
+                i = i + 1
+                adoRST.MoveNext()
+            Loop
+        End If
         adoRST.Close()
         aCONNECTION.Close()
         adoRST = Nothing

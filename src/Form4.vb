@@ -149,7 +149,8 @@ Partial Public Class Form4
         aConn.Open(strCon)
         aRst = New ADODB.Recordset
         aRst.Open("SELECT * FROM Te俳句Copy ORDER BY 俳句ID", aConn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-        If Not aRst.EOF Then
+        If aRst.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             aRst.MoveFirst()
             While Not aRst.EOF
                 For Each aRow In aDTBle1.Rows

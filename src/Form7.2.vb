@@ -258,7 +258,8 @@ Partial Public Class Form7
         cn.Open("SELECT * FROM Te季節 ORDER BY 季節ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
         ' The EOF test keeps MoveFirst off an empty table. With no rows the grid is still bound,
         ' to an empty table.
-        If cn.EOF = False Then
+        If cn.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             Dim n As Integer = 0
             cn.MoveFirst()
             While cn.EOF = False
@@ -353,7 +354,8 @@ Partial Public Class Form7
 
         Dim sKisetuID As Byte
         Dim sKisetu As String
-        If rs.EOF = False Then
+        If rs.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての
@@ -405,7 +407,8 @@ Partial Public Class Form7
         cn = New ADODB.Recordset
         ' Rows are shown in 項目ID order. AllowSorting is off below.
         cn.Open("SELECT * FROM Te項目 ORDER BY 項目ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
-        If cn.EOF = False Then
+        If cn.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             Dim n As Integer = 0
             cn.MoveFirst()
             While cn.EOF = False
@@ -492,7 +495,8 @@ Partial Public Class Form7
 
         Dim sKomokuID As Byte
         Dim sKomoku As String
-        If rs.EOF = False Then
+        If rs.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての
@@ -544,7 +548,8 @@ Partial Public Class Form7
         cn = New ADODB.Recordset
         ' Rows are shown in 区分ID order. AllowSorting is off below.
         cn.Open("SELECT * FROM Te区分 ORDER BY 区分ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
-        If cn.EOF = False Then
+        If cn.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             Dim n As Integer = 0
             cn.MoveFirst()
             While cn.EOF = False
@@ -633,7 +638,8 @@ Partial Public Class Form7
 
         Dim sKubunID As Byte
         Dim sKubun As String
-        If rs.EOF = False Then
+        If rs.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての
@@ -687,7 +693,8 @@ Partial Public Class Form7
         ' Rows are shown in 作者ID order. AllowSorting is off below.
         rs.Open("SELECT * FROM Te作者 ORDER BY 作者ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
 
-        If rs.EOF = False Then
+        If rs.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての
@@ -777,7 +784,8 @@ Partial Public Class Form7
 
         Dim sSakusyaID As Byte
         Dim sSakusya As String
-        If rs.EOF = False Then
+        If rs.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての

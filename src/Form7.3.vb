@@ -160,7 +160,8 @@ Partial Public Class Form7
         'データー更新
         xSql = "SELECT * FROM Te" & xTable & " ORDER BY " & xTable & "ID"
         xRs.Open(xSql, xCon, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-        If xRs.EOF = False Then
+        If xRs.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             xRs.MoveFirst()
             xNo = 0
             While xRs.EOF = False

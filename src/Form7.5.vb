@@ -18,7 +18,8 @@ Partial Public Class Form7
         strSQL = "SELECT * FROM Te文字 ORDER BY SeNo"
         rs = New ADODB.Recordset
         rs.Open(strSQL, cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-        If Not rs.EOF Then
+        If rs.EOF Then ' 開けなかったときも、ここで抜けます
+        Else
             rs.MoveFirst()
             ' moPrinter is set only when the table has rows, so an empty table leaves the previous
             ' printer unchanged.

@@ -218,7 +218,8 @@ Module Module1
         rs.Open(sql2F, MyCn, 2, 3)
 
 
-        If Not MyRe.EOF() Then
+        If MyRe.EOF() Then ' 開けなかったときも、ここで抜けます
+        Else
             MyRe.MoveFirst()
             ' Co is reused here as the last field index. Columns are copied by position, so
             ' Te俳句Copy must start with the same columns in the same order as Te俳句.
@@ -317,7 +318,8 @@ Module Module1
             myDay = 0
         End If
 
-        If Not rs.EOF() Then
+        If rs.EOF() Then ' 開けなかったときも、ここで抜けます
+        Else
             rs.MoveFirst()
             Co = rs.Fields.Count - 1
 
@@ -379,7 +381,8 @@ Module Module1
         rs.Open(sql2, MyCn, 2, 3)
 
 
-        If Not MyRe.EOF() Then
+        If MyRe.EOF() Then ' 開けなかったときも、ここで抜けます
+        Else
             MyRe.MoveFirst()
 
             Dim HuNo1 As Integer
@@ -455,7 +458,8 @@ Module Module1
                 MyRe.Open(moSQL1, MyCn, 2, 3)
 
 
-                If Not MyRe.EOF() Then
+                If MyRe.EOF() Then ' 開けなかったときも、ここで抜けます
+                Else
                     MyRe.MoveFirst()
 
                     While Not MyRe.EOF()

@@ -26,9 +26,11 @@ Namespace ADODB
     Public Class Connection
         Friend Db As SqliteConnection
 
+        ' Like ADO, a connection that fails to open stays closed.
         Public Sub Open(ByVal ConnectionString As String)
-            Db = New SqliteConnection("Data Source=" & DataSourceOf(ConnectionString) & ";Version=3;FailIfMissing=True;")
-            Db.Open()
+            Dim c As New SqliteConnection("Data Source=" & DataSourceOf(ConnectionString) & ";Version=3;FailIfMissing=True;")
+            c.Open()
+            Db = c
         End Sub
 
         Public Sub Close()
@@ -125,8 +127,10 @@ Namespace ADODB
             End Get
         End Property
 
+        ' Like ADO, a recordset that is closed, or whose Open failed, raises instead of answering.
         Public ReadOnly Property EOF As Boolean
             Get
+                If Con Is Nothing Then Throw New InvalidOperationException("レコードセットが閉じています。")
                 Return Pos >= Rows.Count
             End Get
         End Property
@@ -149,7 +153,12 @@ Namespace ADODB
             End If
             If Con Is Nothing Then Throw New InvalidOperationException("接続が開いていません。")
             Me.Source = CStr(Source)
-            Load()
+            Try
+                Load()
+            Catch
+                Con = Nothing ' a recordset whose Open failed stays closed, as in ADO
+                Throw
+            End Try
         End Sub
 
         Private Sub Load()

@@ -3,13 +3,15 @@ Imports System.Reflection
 
 Public Class Form7Tests
 
-    Private Shared Function Open7(ByRef f1 As Form1) As Form7
+    ' started runs once Form1 has started, before the click.
+    Private Shared Function Open7(ByRef f1 As Form1, Optional ByVal started As Action = Nothing) As Form7
         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is Form1 Or TypeOf x Is Form7).ToList()
             f.Dispose() ' left by a failed test
         Next
         f1 = New Form1
         f1.Show()
         Pump(50)
+        If started IsNot Nothing Then started()
         Dim m As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
         Fire(f1.PictureBox4, "MouseDown", m)
         Fire(f1.PictureBox4, "MouseUp", m)
@@ -84,6 +86,20 @@ Public Class Form7Tests
                End Sub)
         ' What Form2's ID lookups read (SELECT * FROM Te季節 WHERE 季節ID = n).
         Assert.Equal("梅雨", Rows("SELECT * FROM Te季節 WHERE 季節ID = 5")(0)(1))
+    End Sub
+
+    ' データベースに繋がらなくても、画面は空の一覧で開く
+    <Fact>
+    Public Sub WithoutTheDatabaseTheGridsOpenEmpty()
+        Ui.Run(Sub()
+                   FreshDb()
+                   Dim f1 As Form1 = Nothing
+                   Dim f7 = Open7(f1, Sub() strCon = strCon.Replace("HaDB.mdb", "NoHaDB.mdb"))
+                   For Each g In {f7.DataGrid2, f7.DataGrid3, f7.DataGrid4, f7.DataGrid5}
+                       Assert.Empty(CType(g.DataSource, DataSet).Tables(0).Rows)
+                   Next
+                   Done(f1, f7)
+               End Sub, 30)
     End Sub
 
     <Fact>

@@ -9,39 +9,46 @@ Imports Mono.Data.Sqlite
 
 Public Module Ui
     Private Host As Form
+    Private HostThread As Thread
     Private Watcher As Windows.Forms.Timer
     Public Answers As New Queue(Of DialogResult)
     Public Said As New List(Of String)
     Public DialogHandler As Action(Of Form)
 
-    ' Runs job on the UI thread and passes back what it threw.
-    Public Sub Run(ByVal job As Action)
+    ' Runs job on the UI thread and passes back what it threw; a job that does not end within seconds
+    ' fails, and its UI thread is stopped (the next job starts another).
+    Public Sub Run(ByVal job As Action, Optional ByVal seconds As Integer = 300)
         If Host Is Nothing Then StartHost()
         Dim err As Exception = Nothing
-        Host.Invoke(New MethodInvoker(Sub()
-                                          Try
-                                              job()
-                                          Catch ex As Exception
-                                              err = ex
-                                          End Try
-                                      End Sub))
+        Dim r = Host.BeginInvoke(New MethodInvoker(Sub()
+                                                       Try
+                                                           job()
+                                                       Catch ex As Exception
+                                                           err = ex
+                                                       End Try
+                                                   End Sub))
+        If Not r.AsyncWaitHandle.WaitOne(seconds * 1000) Then
+            HostThread.Abort()
+            Host = Nothing
+            Throw New Exception("hangs: no end after " & seconds & " s")
+        End If
         If err IsNot Nothing Then Throw New Exception(err.Message, err)
     End Sub
 
     Private Sub StartHost()
         Dim ready As New ManualResetEvent(False)
-        Dim t As New Thread(Sub()
-                                Host = New Form With {.ShowInTaskbar = False}
-                                Dim h = Host.Handle
-                                Watcher = New Windows.Forms.Timer With {.Interval = 50}
-                                AddHandler Watcher.Tick, AddressOf Watch
-                                Watcher.Start()
-                                ready.Set()
-                                Application.Run()
-                            End Sub)
-        t.IsBackground = True
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
+        HostThread = New Thread(Sub()
+                                    Host = New Form With {.ShowInTaskbar = False}
+                                    Dim h = Host.Handle
+                                    Watcher = New Windows.Forms.Timer With {.Interval = 50}
+                                    AddHandler Watcher.Tick, AddressOf Watch
+                                    Watcher.Start()
+                                    ready.Set()
+                                    Application.Run()
+                                End Sub)
+        HostThread.IsBackground = True
+        HostThread.SetApartmentState(ApartmentState.STA)
+        HostThread.Start()
         ready.WaitOne()
     End Sub
 
