@@ -215,9 +215,9 @@ Partial Public Class Form2
 
     End Sub
 
-    ' 俳句を登録、又修正
+    ' 俳句を登録、又修正 (登録できなければ知らせて False、入力は残ります)
 
-    Private Sub HaikuTouroku()
+    Private Function HaikuTouroku() As Boolean
 
         On Error Resume Next
 
@@ -226,9 +226,18 @@ Partial Public Class Form2
         Dim j As Integer = CInt(LaNoB.Text)
         Dim RSql As String
 
+        If Not IsDate(TeHizuke.Text) Then
+            MsgBox("　日付を入力して下さい。　", MsgBoxStyle.OkOnly, " 楽し句")
+            Exit Function
+        End If
+
         ' データベースへの接続
         Dim Cn As New ADODB.Connection
         Cn.Open(strCon)
+        If Err.Number <> 0 Then
+            MsgBox("　データベースが開けません。登録されませんでした。　", MsgBoxStyle.OkOnly, " 楽し句")
+            Exit Function
+        End If
 
         Dim Rs As New ADODB.Recordset
 
@@ -307,8 +316,9 @@ Partial Public Class Form2
         Cn = Nothing
 
         DtGridHaikuCC(CByte(TextBox5.Text), CByte(TextBox6.Text), CByte(TextBox7.Text), CByte(TextBox8.Text))
+        HaikuTouroku = True
 
-    End Sub
+    End Function
 
     '表示の新規作成、準備
 
@@ -495,8 +505,7 @@ Partial Public Class Form2
                 SinkiCuria()
             Case Keys.F12
                 ' F12 saves without the 25-character trim that Button1 applies.
-                HaikuTouroku()
-                SinkiCuria()
+                If HaikuTouroku() Then SinkiCuria()
                 TeHizuke.Focus()
         End Select
 
@@ -543,8 +552,7 @@ Partial Public Class Form2
                 TeMoji.Text = Mid(TeMoji.Text, 1, 25)
                 MsgBox("　文字数が ２５ を超えました、２５文字のみ記録されます。　", MsgBoxStyle.OkOnly, " 楽し句")
             End If
-            HaikuTouroku()
-            SinkiCuria()
+            If HaikuTouroku() Then SinkiCuria()
         End If
         TeHizuke.Focus()
 

@@ -124,6 +124,28 @@ Public Class Form2Tests
         Assert.Equal({"1:新しい句"}, Texts())
     End Sub
 
+    ' 日付が無いときも、データベースに繋がらないときも、知らせて入力を残す
+    <Fact>
+    Public Sub AnEntryThatCannotBeSavedStaysAndIsReported()
+        Ui.Run(Sub()
+                   FreshDb()
+                   Dim f = Open()
+                   f.TeMoji.Text = "日付なし"
+                   Click(f.Button1)
+                   Assert.Equal("日付なし", f.TeMoji.Text)
+                   Typed(f.TeHizuke, "2024/3/1")
+                   strCon = strCon.Replace("HaDB.mdb", "NoHaDB.mdb")
+                   Click(f.Button1)
+                   Assert.Equal("日付なし", f.TeMoji.Text)
+                   Assert.Equal(2, Said.Count)
+                   moStartAA()
+                   Click(f.Button1)
+                   Assert.Equal("", f.TeMoji.Text)
+                   f.Close()
+               End Sub, 30)
+        Assert.Equal({"1:日付なし"}, Texts())
+    End Sub
+
     <Fact>
     Public Sub UnknownIdResetsItsBoxToZeroAndBlanksTheName()
         Ui.Run(Sub()
