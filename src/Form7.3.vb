@@ -51,8 +51,8 @@ Partial Public Class Form7
         Dim xSql, xTable As String
         Dim xId As Byte
 
-        ' IDs are stored as Byte, so only numbers from 1 to 255 convert in CByte.
-        If (Val(Me.TextNo.Text) > 0) And (Me.TextBun.Text.Length > 0) Then
+        ' IDs are stored as Byte, so only numbers from 1 to 255 are taken.
+        If (Val(Me.TextNo.Text) > 0) And (Val(Me.TextNo.Text) < 256) And (Me.TextBun.Text.Length > 0) Then
             xId = CByte(Me.TextNo.Text)
         Else
             Exit Sub

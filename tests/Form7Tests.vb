@@ -62,6 +62,8 @@ Public Class Form7Tests
                    f7.TextBun.Text = "梅雨"
                    Click(f7.Button1)
                    Click(f7.Button1) ' 空の欄のまま、もう一度
+                   f7.TextNo.Text = "300" : f7.TextBun.Text = "雪"
+                   Click(f7.Button1) ' 255 を超える番号は登録されない
                    For i = 0 To 3
                        Assert.NotSame(before(i), grids(i).DataSource)
                    Next
