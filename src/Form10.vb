@@ -811,6 +811,10 @@ Public Class Form10
                 myHe = myImag.Height
                 myWa = myImag.Width
                 myPictureBox = CType(Panel4.Controls(CInt(myChuranesu)), PictureBox)
+                ' 前回の調整を戻して、130 x 130 の枠から始めます。
+                myPictureBox.Left -= CInt((130 - myPictureBox.Width) / 2)
+                myPictureBox.Top -= CInt((130 - myPictureBox.Height) / 2)
+                myPictureBox.Size = New Size(130, 130)
 
                 ' Fits the image into the 130 by 130 slot and keeps its aspect ratio. For a 600
                 ' wide by 800 high image, the width becomes CInt(130 * 0.75) = 98 and the box
@@ -821,8 +825,8 @@ Public Class Form10
                     myPictureBox.Left = CInt(myPictureBox.Left + ((130 - myHa) / 2))
                 Else
                     ' A landscape image such as 800 by 600 gets height 130 * 0.75, which rounds to
-                    ' 98 while PictureBox3 is still 130 high. The box then moves down by 16.
-                    myHa = CInt(PictureBox3.Height * (myHe / myWa))
+                    ' 98. The box then moves down by 16.
+                    myHa = CInt(130 * (myHe / myWa))
                     myPictureBox.Height = myHa
                     myPictureBox.Top = CInt(myPictureBox.Top + ((130 - myHa) / 2))
                 End If

@@ -132,6 +132,19 @@ Public Class Form10Tests
             f.ComboBox3.SelectedIndex = 3
             Assert.Equal("有効なイメージファイルを指定してください", Said.Single())
             Assert.Equal(Photo & "sample2.png", f.LaImNameB.Text)
+            ' two landscape photos, shown twice: each box fits its own slot, the second time too
+            Dim keep = moPath
+            moPath = IO.Path.GetTempPath() & "haikuPK"
+            IO.Directory.CreateDirectory(moPath & "/写真")
+            For Each n In {"/写真/a.png", "/写真/b.png"}
+                IO.File.Copy(Photo & "sample2.png", moPath & n, True)
+            Next
+            For i = 1 To 2
+                f.ComboBox3.SelectedIndex = 1
+                f.ComboBox3.SelectedIndex = 2
+                Assert.Equal({New Rectangle(20, 48, 130, 98), New Rectangle(20, 316, 130, 98)}, {f.PictureBox3.Bounds, f.PictureBox4.Bounds})
+            Next
+            moPath = keep
         End Sub)
     End Sub
 
