@@ -133,16 +133,15 @@ Partial Public Class Form2
         Else
             adoRST.MoveFirst()
             While Not adoRST.EOF
-                ' A row whose 俳句 is null is still added. It carries the ID and text of the
-                ' previous non-null row, or 0 and Nothing if no such row came before.
+                ' A row whose 俳句 is null is left out, neither listed nor counted.
                 If Not IsDBNull(adoRST.Fields("俳句").Value) Then
                     aiHaS = adoRST.Fields("俳句ID").Value
                     asHaK = adoRST.Fields("俳句").Value
+                    ' The "No" column is Int32 while aiHaS is Long. An ID above Int32.MaxValue fails
+                    ' conversion, and the error is skipped. i is still incremented for that row.
+                    aDTBLE1.Rows.Add(New Object() {aiHaS, asHaK})
+                    i = i + 1
                 End If
-                ' The "No" column is Int32 while aiHaS is Long. An ID above Int32.MaxValue fails
-                ' conversion, and the error is skipped. i is still incremented for that row.
-                aDTBLE1.Rows.Add(New Object() {aiHaS, asHaK})
-                i = i + 1
                 adoRST.MoveNext()
             End While
         End If
@@ -230,9 +229,9 @@ Partial Public Class Form2
                 If Not IsDBNull(adoRST.Fields("俳句").Value) Then
                     aiHaS = adoRST.Fields("俳句ID").Value
                     asHaK = adoRST.Fields("俳句").Value
+                    aDTBLE1.Rows.Add(New Object() {aiHaS, asHaK})
+                    i = i + 1
                 End If
-                aDTBLE1.Rows.Add(New Object() {aiHaS, asHaK})
-                i = i + 1
                 adoRST.MoveNext()
             End While
         End If
@@ -316,9 +315,9 @@ Partial Public Class Form2
                 If Not IsDBNull(aRst.Fields("俳句").Value) Then
                     aiHaS = aRst.Fields("俳句ID").Value
                     asHaK = aRst.Fields("俳句").Value
+                    aDTBle1.Rows.Add(New Object() {aiHaS, asHaK})
+                    iFc = iFc + 1
                 End If
-                aDTBle1.Rows.Add(New Object() {aiHaS, asHaK})
-                iFc = iFc + 1
                 aRst.MoveNext()
             End While
         End If
@@ -363,9 +362,9 @@ Partial Public Class Form2
                     ' and 作者 grids.
                     aiKiS = adoRST.Fields("季節ID").Value
                     asKiS = adoRST.Fields("季節").Value
+                    aDTBLE1.Rows.Add(New Object() {aiKiS, asKiS})
+                    i = i + 1
                 End If
-                aDTBLE1.Rows.Add(New Object() {aiKiS, asKiS})
-                i = i + 1
                 adoRST.MoveNext()
             End While
         End If
@@ -436,9 +435,9 @@ Partial Public Class Form2
                 If Not IsDBNull(adoRST.Fields("項目").Value) Then
                     aiKoM = adoRST.Fields("項目ID").Value
                     asKoM = adoRST.Fields("項目").Value
+                    aDTBLE1.Rows.Add(New Object() {aiKoM, asKoM})
+                    i = i + 1
                 End If
-                aDTBLE1.Rows.Add(New Object() {aiKoM, asKoM})
-                i = i + 1
                 adoRST.MoveNext()
             End While
         End If
@@ -510,9 +509,9 @@ Partial Public Class Form2
                 If Not IsDBNull(adoRST.Fields("区分").Value) Then
                     aiKuB = adoRST.Fields("区分ID").Value
                     asKuB = adoRST.Fields("区分").Value
+                    aDTBLE1.Rows.Add(New Object() {aiKuB, asKuB})
+                    i = i + 1
                 End If
-                aDTBLE1.Rows.Add(New Object() {aiKuB, asKuB})
-                i = i + 1
                 adoRST.MoveNext()
             End While
         End If
@@ -584,9 +583,9 @@ Partial Public Class Form2
                 If Not IsDBNull(adoRST.Fields("作者").Value) Then
                     aiSaK = adoRST.Fields("作者ID").Value
                     asSaK = adoRST.Fields("作者").Value
+                    aDTBLE1.Rows.Add(New Object() {aiSaK, asSaK})
+                    i = i + 1
                 End If
-                aDTBLE1.Rows.Add(New Object() {aiSaK, asSaK})
-                i = i + 1
                 adoRST.MoveNext()
             End While
         End If

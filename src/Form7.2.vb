@@ -118,6 +118,7 @@ Partial Public Class Form7
         ftEx.Dispose()
         brEx.Dispose()
         g1.Dispose()
+        g2.Dispose()
 
     End Sub
     Private Sub DrawVerticalStringHaBB(ByVal foN As String, ByVal foS As Single)
@@ -266,9 +267,9 @@ Partial Public Class Form7
                 If Not IsDBNull(cn.Fields("季節").Value) Then
                     sKisetuID = cn.Fields("季節ID").Value
                     sKisetu = cn.Fields("季節").Value
+                    dtable.Rows.Add(New Object() {sKisetuID, sKisetu})
+                    n = n + 1
                 End If
-                dtable.Rows.Add(New Object() {sKisetuID, sKisetu})
-                n = n + 1
                 cn.MoveNext()
             End While
         End If
@@ -363,9 +364,9 @@ Partial Public Class Form7
                 If Not IsDBNull(rs.Fields("季節").Value) Then
                     sKisetuID = rs.Fields("季節ID").Value
                     sKisetu = rs.Fields("季節").Value
+                    dtable.Rows.Add(New Object() {sKisetuID, sKisetu})
+                    n = n + 1
                 End If
-                dtable.Rows.Add(New Object() {sKisetuID, sKisetu})
-                n = n + 1
                 rs.MoveNext()
             End While
         End If
@@ -415,9 +416,9 @@ Partial Public Class Form7
                 If Not IsDBNull(cn.Fields("項目").Value) Then
                     sKomokuID = cn.Fields("項目ID").Value
                     sKomoku = cn.Fields("項目").Value
+                    dtable.Rows.Add(New Object() {sKomokuID, sKomoku})
+                    n = n + 1
                 End If
-                dtable.Rows.Add(New Object() {sKomokuID, sKomoku})
-                n = n + 1
                 cn.MoveNext()
             End While
         End If
@@ -504,9 +505,9 @@ Partial Public Class Form7
                 If Not IsDBNull(rs.Fields("項目").Value) Then
                     sKomokuID = rs.Fields("項目ID").Value
                     sKomoku = rs.Fields("項目").Value
+                    dtable.Rows.Add(New Object() {sKomokuID, sKomoku})
+                    n = n + 1
                 End If
-                dtable.Rows.Add(New Object() {sKomokuID, sKomoku})
-                n = n + 1
                 rs.MoveNext()
             End While
         End If
@@ -556,9 +557,9 @@ Partial Public Class Form7
                 If Not IsDBNull(cn.Fields("区分").Value) Then
                     sKubunID = cn.Fields("区分ID").Value
                     sKubun = cn.Fields("区分").Value
+                    dtable.Rows.Add(New Object() {sKubunID, sKubun})
+                    n = n + 1
                 End If
-                dtable.Rows.Add(New Object() {sKubunID, sKubun})
-                n = n + 1
                 cn.MoveNext()
             End While
         End If
@@ -647,9 +648,9 @@ Partial Public Class Form7
                 If Not IsDBNull(rs.Fields("区分").Value) Then
                     sKubunID = rs.Fields("区分ID").Value
                     sKubun = rs.Fields("区分").Value
+                    dtable.Rows.Add(New Object() {sKubunID, sKubun})
+                    n = n + 1
                 End If
-                dtable.Rows.Add(New Object() {sKubunID, sKubun})
-                n = n + 1
                 rs.MoveNext()
             End While
         End If
@@ -703,9 +704,9 @@ Partial Public Class Form7
                     sSakusyaID = rs.Fields("作者ID").Value
                     sSakusya = rs.Fields("作者").Value
 
+                    dtable.Rows.Add(New Object() {sSakusyaID, sSakusya})
+                    n = n + 1
                 End If
-                dtable.Rows.Add(New Object() {sSakusyaID, sSakusya})
-                n = n + 1
                 rs.MoveNext()
             End While
         End If
@@ -794,9 +795,9 @@ Partial Public Class Form7
                     sSakusyaID = rs.Fields("作者ID").Value
                     sSakusya = rs.Fields("作者").Value
 
+                    dtable.Rows.Add(New Object() {sSakusyaID, sSakusya})
+                    n = n + 1
                 End If
-                dtable.Rows.Add(New Object() {sSakusyaID, sSakusya})
-                n = n + 1
                 rs.MoveNext()
             End While
         End If
