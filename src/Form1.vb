@@ -82,6 +82,7 @@ Public Class Form1
         Dim myFormat As New StringFormat
         myFormat.FormatFlags = StringFormatFlags.DirectionVertical
         g.DrawString(text, font, brush, x, y, myFormat)
+        myFormat.Dispose()
         font.Dispose()
         brush.Dispose()
         g.Dispose()
@@ -170,6 +171,7 @@ Public Class Form1
         ' anything else.
         objMutex = New System.Threading.Mutex(False, "app431")
         If objMutex.WaitOne(0, False) = False Then
+            objMutex = Nothing ' Form1_Closing then leaves the other copy's database alone
             Me.Close()
             Exit Sub
         End If
@@ -344,6 +346,7 @@ Public Class Form1
     ''' successful compact. HaDB.mdb must have no open connection at this point.
     ''' </summary>
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        If objMutex Is Nothing Then Exit Sub
         Dim Jet As New JRO.JetEngine
         Cursor = Cursors.WaitCursor
         Dim newFile As String = moPath & "\NewHaDB.mdb"

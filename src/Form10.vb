@@ -622,8 +622,7 @@ Public Class Form10
                     'ダイアログボックスを表示する
                     If .ShowDialog() = DialogResult.OK Then
                         ' FilterIndex 1 shows all files, so this check is what rejects non-images.
-                        ' It is case-sensitive, and only lowercase extensions pass.
-                        If (System.IO.Path.GetExtension(.FileName) = ".bmp") Or (System.IO.Path.GetExtension(.FileName) = ".png") Or (System.IO.Path.GetExtension(.FileName) = ".jpg") Or (System.IO.Path.GetExtension(.FileName) = ".jpeg") Or (System.IO.Path.GetExtension(.FileName) = ".jif") Then
+                        If (LCase(System.IO.Path.GetExtension(.FileName)) = ".bmp") Or (LCase(System.IO.Path.GetExtension(.FileName)) = ".png") Or (LCase(System.IO.Path.GetExtension(.FileName)) = ".jpg") Or (LCase(System.IO.Path.GetExtension(.FileName)) = ".jpeg") Or (LCase(System.IO.Path.GetExtension(.FileName)) = ".jif") Then
                             If RadioButton1.Checked = True Then
                                 PictureBox2.Image = FromFile(.FileName)
                                 LaImNameB.Text = .FileName
@@ -722,6 +721,7 @@ Public Class Form10
         Dim myRe As System.Drawing.Size = Panel1.Size
         ' The bitmap is the panel size plus 2. Panel1.Size serves both layouts because Panel3 has
         ' the same size.
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
         memoryImage = New Bitmap(CInt(myRe.Width + 2), CInt(myRe.Height + 2), myGr)
         'Bitmapオブジェクトに関連付けられたGraphicsオブジェクトを作成
         memoryGraphics = Graphics.FromImage(memoryImage)
@@ -734,6 +734,8 @@ Public Class Form10
         'デバイスコンテキストを解放する
         myGr.ReleaseHdc(winHdcSrc)
         memoryGraphics.ReleaseHdc(winHdcDest)
+        memoryGraphics.Dispose()
+        myGr.Dispose()
     End Sub
 
     '*****************************************
@@ -796,10 +798,9 @@ Public Class Form10
         Dim myPictureBox As PictureBox
         Dim myImag As System.Drawing.Image
         Dim myChuranesu As Byte = 0
-        ' Loads at most five images from the 写真 folder, in the order GetFiles returns them. The
-        ' extension test is case-sensitive, so a file ending in ".JPG" is skipped.
+        ' Loads at most five images from the 写真 folder, in the order GetFiles returns them.
         For Each myFI In System.IO.Directory.GetFiles(moPath & "\写真\")
-            If Microsoft.VisualBasic.Right(myFI, 4) = ".bmp" Or Microsoft.VisualBasic.Right(myFI, 4) = ".png" Or Microsoft.VisualBasic.Right(myFI, 4) = ".jpg" Or Microsoft.VisualBasic.Right(myFI, 5) = ".jpeg" Or Microsoft.VisualBasic.Right(myFI, 4) = ".gif" Then
+            If LCase(Microsoft.VisualBasic.Right(myFI, 4)) = ".bmp" Or LCase(Microsoft.VisualBasic.Right(myFI, 4)) = ".png" Or LCase(Microsoft.VisualBasic.Right(myFI, 4)) = ".jpg" Or LCase(Microsoft.VisualBasic.Right(myFI, 5)) = ".jpeg" Or LCase(Microsoft.VisualBasic.Right(myFI, 4)) = ".gif" Then
 
                 ' Panel5.Controls indexes 0 to 4 are the hidden Label7 to Label11, and
                 ' Panel4.Controls indexes 0 to 4 are PictureBox3, 4, 5, 6, 7, both in designer add
@@ -929,14 +930,14 @@ Public Class Form10
             myPictureBox.Top = myPictureBox.Top + (EY - meY)
         ElseIf myMov(1) = True Then
             myPictureBox.Left = myPictureBox.Left + (EX - meX)       '    //   幅を変える
-            myPictureBox.Width = meL + meW - myPictureBox.Left + (EX - meX)
+            myPictureBox.Width = meL + meW - myPictureBox.Left
         ElseIf myMov(2) = True Then
             ' The right edge follows the cursor with a 5 px margin. For example, cursor x = 120
             ' gives width 125.
             myPictureBox.Width = EX + 5
         ElseIf myMov(3) = True Then
             myPictureBox.Top = myPictureBox.Top + (EY - meY)
-            myPictureBox.Height = meT + meH - myPictureBox.Top + (EY - meY)
+            myPictureBox.Height = meT + meH - myPictureBox.Top
         ElseIf myMov(4) = True Then
             myPictureBox.Height = EY + 5
         Else
@@ -1121,7 +1122,7 @@ Public Class Form10
                 myTextBox.Left = myTextBox.Left + (EX - meX)
             ElseIf myMov(7) = True Then
                 myTextBox.Left = myTextBox.Left + (EX - meX)
-                myTextBox.Width = meL + meW - myTextBox.Left + (EX - meX)
+                myTextBox.Width = meL + meW - myTextBox.Left
             ElseIf myMov(8) = True Then
                 myTextBox.Width = EX + 5
             Else

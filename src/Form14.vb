@@ -333,14 +333,14 @@ Partial Class Form14
             .FilterIndex = 1
             .RestoreDirectory = True
             If .ShowDialog() = DialogResult.OK Then
-                ' The comparison is case-sensitive, so ".PNG" is rejected. ".bmp" is accepted even
-                ' though no filter lists it.
-                If System.IO.Path.GetExtension(.FileName) = ".bmp" _
-                Or System.IO.Path.GetExtension(.FileName) = ".png" _
-                Or System.IO.Path.GetExtension(.FileName) = ".jpg" _
-                Or System.IO.Path.GetExtension(.FileName) = ".jpeg" _
-                Or System.IO.Path.GetExtension(.FileName) = ".jif" Then
+                ' ".bmp" is accepted even though no filter lists it.
+                If LCase(System.IO.Path.GetExtension(.FileName)) = ".bmp" _
+                Or LCase(System.IO.Path.GetExtension(.FileName)) = ".png" _
+                Or LCase(System.IO.Path.GetExtension(.FileName)) = ".jpg" _
+                Or LCase(System.IO.Path.GetExtension(.FileName)) = ".jpeg" _
+                Or LCase(System.IO.Path.GetExtension(.FileName)) = ".jif" Then
                     imX = Panel1.Controls(Z)
+                    If imX.Image IsNot Nothing Then imX.Image.Dispose()
                     imX.Image = FromFile(.FileName)
                     laX = Panel3.Controls(Z)
                     ' The label keeps the path that PrintButton_Click saves.

@@ -545,7 +545,7 @@ Partial Public Class Form2
 
         If TeMoji.Text.Length > 0 Then
 
-            Dim Tad As Byte = CByte(TeMoji.Text.Length)
+            Dim Tad As Integer = TeMoji.Text.Length
 
             ' Example: a 30-character poem keeps only its first 25 characters.
             If Tad > 25 Then

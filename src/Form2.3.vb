@@ -35,9 +35,7 @@ Partial Public Class Form2
             .FilterIndex = 1
             If .ShowDialog() = DialogResult.OK Then
 
-                ' The extension comparison is case-sensitive, so a name such as "X.MDB" is saved
-                ' as "X.MDB.mdb".
-                If System.IO.Path.GetExtension(.FileName) = ".mdb" Then
+                If LCase(System.IO.Path.GetExtension(.FileName)) = ".mdb" Then
 
                     FileCopy(moPath + "\HaDB.mdb", .FileName)
 
@@ -91,8 +89,8 @@ Partial Public Class Form2
 
             If .ShowDialog() = DialogResult.OK Then
 
-                ' Only names ending exactly in ".mdb" are accepted, so "X.MDB" is rejected.
-                If System.IO.Path.GetExtension(.FileName) = ".mdb" Then
+                ' Only names ending in ".mdb" (in any case) are accepted.
+                If LCase(System.IO.Path.GetExtension(.FileName)) = ".mdb" Then
 
                     ' This replaces the working database file in moPath with the chosen backup.
                     FileCopy(.FileName, moPath + "\HaDB.mdb")

@@ -225,6 +225,7 @@ Partial Public Class Form7
             TextBox1.Text = xRs.Fields("GrID").Value
         End If
         xRs.Close()
+        xCon.Close()
 
         xRs = Nothing
         xCon = Nothing

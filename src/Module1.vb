@@ -279,6 +279,7 @@ Module Module1
 
         MyRe.Close()
         MyRe = Nothing
+        MyCn.Close()
         MyCn = Nothing
 
     End Sub
