@@ -28,8 +28,11 @@ Friend Module CoverHelp
     End Sub
 
     ' Types name in Mono's file dialog and presses Open. Mono's thumbnail thread, which holds a lock Open
-    ' takes while it waits for the UI thread, is first told to stop and redraw nothing.
+    ' takes while it waits for the UI thread, is first told to stop and redraw nothing. A dialog given no
+    ' folder starts beside the tests: Mono's would start at its last folder or ~/Desktop, and refuse
+    ' Open with a message when that folder is missing.
     Public Sub AnswerFile(ByVal dlg As FileDialog, ByVal name As String)
+        If dlg.InitialDirectory = "" Then dlg.InitialDirectory = Application.StartupPath
         DialogHandler = Sub(d As Form)
             Dim tc = Field(Of Object)(Field(Of Object)(dlg, "mwfFileView"), "thumbCreator")
             Dim lk As New Object

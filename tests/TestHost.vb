@@ -11,13 +11,15 @@ Public Module Ui
     Private Host As Form
     Private HostThread As Thread
     Private Watcher As Windows.Forms.Timer
+    Private Hung As Boolean
     Public Answers As New Queue(Of DialogResult)
     Public Said As New List(Of String)
     Public DialogHandler As Action(Of Form)
 
     ' Runs job on the UI thread and passes back what it threw; a job that does not end within seconds
-    ' fails, and its UI thread is stopped (the next job starts another).
+    ' fails, and so does every later job at once (the UI thread is still held).
     Public Sub Run(ByVal job As Action, Optional ByVal seconds As Integer = 300)
+        If Hung Then Throw New Exception("not run: an earlier job hangs")
         If Host Is Nothing Then StartHost()
         Dim err As Exception = Nothing
         Dim r = Host.BeginInvoke(New MethodInvoker(Sub()
@@ -28,8 +30,7 @@ Public Module Ui
                                                        End Try
                                                    End Sub))
         If Not r.AsyncWaitHandle.WaitOne(seconds * 1000) Then
-            HostThread.Abort()
-            Host = Nothing
+            Hung = True
             Throw New Exception("hangs: no end after " & seconds & " s")
         End If
         If err IsNot Nothing Then Throw New Exception(err.Message, err)
