@@ -9,7 +9,6 @@ Imports Mono.Data.Sqlite
 
 Public Module Ui
     Private Host As Form
-    Private HostThread As Thread
     Private Watcher As Windows.Forms.Timer
     Private Hung As Boolean
     Public Answers As New Queue(Of DialogResult)
@@ -38,7 +37,7 @@ Public Module Ui
 
     Private Sub StartHost()
         Dim ready As New ManualResetEvent(False)
-        HostThread = New Thread(Sub()
+        Dim hostThread As New Thread(Sub()
                                     Host = New Form With {.ShowInTaskbar = False}
                                     Dim h = Host.Handle
                                     Watcher = New Windows.Forms.Timer With {.Interval = 50}
@@ -47,9 +46,9 @@ Public Module Ui
                                     ready.Set()
                                     Application.Run()
                                 End Sub)
-        HostThread.IsBackground = True
-        HostThread.SetApartmentState(ApartmentState.STA)
-        HostThread.Start()
+        hostThread.IsBackground = True
+        hostThread.SetApartmentState(ApartmentState.STA)
+        hostThread.Start()
         ready.WaitOne()
     End Sub
 
