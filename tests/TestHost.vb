@@ -37,18 +37,18 @@ Public Module Ui
 
     Private Sub StartHost()
         Dim ready As New ManualResetEvent(False)
-        Dim hostThread As New Thread(Sub()
-                                    Host = New Form With {.ShowInTaskbar = False}
-                                    Dim h = Host.Handle
-                                    Watcher = New Windows.Forms.Timer With {.Interval = 50}
-                                    AddHandler Watcher.Tick, AddressOf Watch
-                                    Watcher.Start()
-                                    ready.Set()
-                                    Application.Run()
-                                End Sub)
-        hostThread.IsBackground = True
-        hostThread.SetApartmentState(ApartmentState.STA)
-        hostThread.Start()
+        Dim t As New Thread(Sub()
+                                Host = New Form With {.ShowInTaskbar = False}
+                                Dim h = Host.Handle
+                                Watcher = New Windows.Forms.Timer With {.Interval = 50}
+                                AddHandler Watcher.Tick, AddressOf Watch
+                                Watcher.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
         ready.WaitOne()
     End Sub
 
