@@ -47,7 +47,7 @@ Public Class Form10
 
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form10_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         Top = 2
         Left = 12
@@ -797,7 +797,7 @@ Public Class Form10
         Dim myHa, myWa, myHe As Integer
         Dim myPictureBox As PictureBox
         Dim myImag As System.Drawing.Image
-        Dim myChuranesu As Byte = 0
+        Dim myCnt As Byte = 0
         ' Loads at most five images from the 写真 folder, in the order GetFiles returns them.
         For Each myFI In System.IO.Directory.GetFiles(moPath & "\写真\")
             If LCase(Microsoft.VisualBasic.Right(myFI, 4)) = ".bmp" Or LCase(Microsoft.VisualBasic.Right(myFI, 4)) = ".png" Or LCase(Microsoft.VisualBasic.Right(myFI, 4)) = ".jpg" Or LCase(Microsoft.VisualBasic.Right(myFI, 5)) = ".jpeg" Or LCase(Microsoft.VisualBasic.Right(myFI, 4)) = ".gif" Then
@@ -806,12 +806,12 @@ Public Class Form10
                 ' Panel4.Controls indexes 0 to 4 are PictureBox3, 4, 5, 6, 7, both in designer add
                 ' order. SyaSinKokan reads both by the same index, which keeps each path label
                 ' paired with its thumbnail.
-                CType(Panel5.Controls(CInt(myChuranesu)), System.Windows.Forms.Control).Text = myFI
+                CType(Panel5.Controls(CInt(myCnt)), System.Windows.Forms.Control).Text = myFI
 
                 myImag = FromFile(myFI)
                 myHe = myImag.Height
                 myWa = myImag.Width
-                myPictureBox = CType(Panel4.Controls(CInt(myChuranesu)), PictureBox)
+                myPictureBox = CType(Panel4.Controls(CInt(myCnt)), PictureBox)
                 ' 前回の調整を戻して、130 x 130 の枠から始めます。
                 myPictureBox.Left -= CInt((130 - myPictureBox.Width) / 2)
                 myPictureBox.Top -= CInt((130 - myPictureBox.Height) / 2)
@@ -835,8 +835,8 @@ Public Class Form10
                 myPictureBox.Visible = True
 
                 ' Stops at five because Panel4 holds five thumbnail boxes.
-                myChuranesu = CByte(myChuranesu + 1)
-                If myChuranesu = 5 Then Exit For
+                myCnt = CByte(myCnt + 1)
+                If myCnt = 5 Then Exit For
             End If
 
         Next

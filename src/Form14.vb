@@ -316,7 +316,7 @@ Partial Class Form14
         Call TanzakuHaikuHyouji()
     End Sub
 
-    Private Sub myPictureBoxCrick(ByVal Z As Byte)
+    Private Sub myPictureBoxClick(ByVal Z As Byte)
         Dim X As OpenFileDialog
         Dim imX As PictureBox
         Dim laX As Label
@@ -355,23 +355,23 @@ Partial Class Form14
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
-        Call myPictureBoxCrick(0)
+        Call myPictureBoxClick(0)
     End Sub
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
-        Call myPictureBoxCrick(1)
+        Call myPictureBoxClick(1)
     End Sub
 
     Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
-        Call myPictureBoxCrick(2)
+        Call myPictureBoxClick(2)
     End Sub
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
-        Call myPictureBoxCrick(3)
+        Call myPictureBoxClick(3)
     End Sub
 
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
-        Call myPictureBoxCrick(4)
+        Call myPictureBoxClick(4)
     End Sub
 
     Private Sub Form14_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated

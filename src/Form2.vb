@@ -20,32 +20,32 @@ Partial Public Class Form2
     Friend WithEvents TeMoji As System.Windows.Forms.TextBox
 
     ''' <summary>
-    ''' Z selects Label1 to Label4. Any other value leaves dhLiSu as Nothing. DrawString then fails,
+    ''' Z selects Label1 to Label4. Any other value leaves g as Nothing. DrawString then fails,
     ''' the error is skipped, and nothing is drawn.
     ''' </summary>
     Private Sub DrawVerticalStringID(ByVal Z As Byte, ByVal strNam As String)
         On Error Resume Next
-        Dim dhLiSu As Graphics
+        Dim g As Graphics
         Dim f As Font
         Dim strFContent As String
         Dim b As SolidBrush
-        Dim formDAO As StringFormat
+        Dim myFormat As StringFormat
         Select Case Z
             Case 1
-                dhLiSu = Label1.CreateGraphics
+                g = Label1.CreateGraphics
                 ' Refresh repaints the label at once and clears any earlier drawing. Drawing must
                 ' come after it, or the repaint would cover the new text. Text drawn through
                 ' CreateGraphics is lost on the label's next repaint.
                 Label1.Refresh()
             Case 2
-                dhLiSu = Label2.CreateGraphics
+                g = Label2.CreateGraphics
                 Label2.Refresh()
             Case 3
-                dhLiSu = Label3.CreateGraphics
+                g = Label3.CreateGraphics
                 Label3.Refresh()
             Case 4
                 Label4.Refresh()
-                dhLiSu = Label4.CreateGraphics
+                g = Label4.CreateGraphics
         End Select
         '描画する文字列
         strFContent = strNam
@@ -56,27 +56,27 @@ Partial Public Class Form2
 
         Dim x As Single = 0.0F
         Dim y As Single = 0.0F
-        formDAO = New StringFormat
+        myFormat = New StringFormat
         ' DirectionVertical lays characters top to bottom, with successive lines running right to
         ' left.
-        formDAO.FormatFlags = StringFormatFlags.DirectionVertical
+        myFormat.FormatFlags = StringFormatFlags.DirectionVertical
         ' The origin 0,0 is the label's top-left corner in pixels.
-        dhLiSu.DrawString(strFContent, f, b, x, y, formDAO)
+        g.DrawString(strFContent, f, b, x, y, myFormat)
         'リソースを解放する
         f.Dispose()
         b.Dispose()
-        dhLiSu.Dispose()
+        g.Dispose()
     End Sub
     Private Sub DrawVerticalStringHa()
         On Error Resume Next
-        Dim dhLiSu As Graphics
+        Dim g As Graphics
         Dim f As Font
         Dim strFContent As String
         Dim b As SolidBrush
-        Dim formDAO As StringFormat
+        Dim myFormat As StringFormat
         'ButtonBaのCreateGraphicsメソッドを呼び出し、
         ' Graphicsオブジェクトを取得する
-        dhLiSu = ButtonBa.CreateGraphics()
+        g = ButtonBa.CreateGraphics()
         '描画する文字列
         strFContent = TeMoji.Text
         '文字列を描画するときに使うフォントオブジェクトを作成する
@@ -92,13 +92,13 @@ Partial Public Class Form2
         Dim x As Single = 25
         Dim y As Single = 19
         '縦書きの形式にフォーマット
-        formDAO = New StringFormat
-        formDAO.FormatFlags = StringFormatFlags.DirectionVertical
-        dhLiSu.DrawString(strFContent, f, b, x, y, formDAO)
+        myFormat = New StringFormat
+        myFormat.FormatFlags = StringFormatFlags.DirectionVertical
+        g.DrawString(strFContent, f, b, x, y, myFormat)
         'リソースを解放する
         f.Dispose()
         b.Dispose()
-        dhLiSu.Dispose()
+        g.Dispose()
     End Sub
 
     ''' <summary>

@@ -166,8 +166,8 @@ Partial Public Class Form7
 		On Error Resume Next
 		Panel1.Refresh()
 		Dim X As Byte
-		Dim Zyat As Byte
-        Dim busho As String
+		Dim Xki As Byte
+        Dim strSql As String
 
 		For X = 0 To 4
 			' Clear first so a missing or unregistered row leaves blank fonts and zero sizes, not
@@ -176,29 +176,29 @@ Partial Public Class Form7
 			GroupBox3.Controls.Item(X + 5).Text = 0 '表示文字の書式
 		Next X
 
-		Zyat = ComboBox1.SelectedIndex
-        Select Case Zyat
+		Xki = ComboBox1.SelectedIndex
+        Select Case Xki
             Case 0
-                busho = "SELECT * FROM Te文字 WHERE SeNo = 1"
+                strSql = "SELECT * FROM Te文字 WHERE SeNo = 1"
                 ' Size radio buttons 0 to 2 are enabled only for the full layouts, 0 and 2.
                 GroupBox1.Enabled = True
                 For X = 0 To 2
                     GroupBox1.Controls.Item(X).Enabled = True
                 Next X
             Case 1
-                busho = "SELECT * FROM Te文字 WHERE SeNo = 1"
+                strSql = "SELECT * FROM Te文字 WHERE SeNo = 1"
                 GroupBox1.Enabled = True
                 For X = 0 To 2
                     GroupBox1.Controls.Item(X).Enabled = False
                 Next X
             Case 2
-                busho = "SELECT * FROM Te文字 WHERE SeNo = 2"
+                strSql = "SELECT * FROM Te文字 WHERE SeNo = 2"
                 GroupBox1.Enabled = True
                 For X = 0 To 2
                     GroupBox1.Controls.Item(X).Enabled = True
                 Next X
             Case 3
-                busho = "SELECT * FROM Te文字 WHERE SeNo = 2"
+                strSql = "SELECT * FROM Te文字 WHERE SeNo = 2"
                 GroupBox1.Enabled = True
                 For X = 0 To 2
                     GroupBox1.Controls.Item(X).Enabled = False
@@ -214,10 +214,10 @@ Partial Public Class Form7
         cn.Open(Cn_Str)
 
         rec = New ADODB.Recordset
-        rec.Open(busho, cn, ADODB.CursorTypeEnum.adOpenDynamic)
+        rec.Open(strSql, cn, ADODB.CursorTypeEnum.adOpenDynamic)
         If Not rec.EOF Then
             rec.MoveFirst()
-            If Zyat = 0 Or Zyat = 2 Then 'イラ句＋見出し
+            If Xki = 0 Or Xki = 2 Then 'イラ句＋見出し
                 If rec.Fields("ToHyo").Value = True Then
                     LaFont1.Text = rec.Fields("NamD").Value
                     LaFont2.Text = rec.Fields("NamA").Value
@@ -237,7 +237,7 @@ Partial Public Class Form7
                 Else
                     MsgBox(ComboBox1.Text & "　は、登録されていません。　", , " 楽し句")
                 End If
-            ElseIf Zyat = 1 Or Zyat = 3 Then 'イラ句のみ　見出しのみ，どちらか
+            ElseIf Xki = 1 Or Xki = 3 Then 'イラ句のみ　見出しのみ，どちらか
                 If rec.Fields("ToIn").Value = True Then
                     LaFont4.Text = rec.Fields("InHaiku").Value
                     LaFont5.Text = rec.Fields("InNam").Value

@@ -252,31 +252,31 @@ Partial Public Class Form7
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
         MyConnection.Open(strCon)
-        Dim cn As ADODB.Recordset 'レコード検索するADODB.Recordsetオブジェクト
-        cn = New ADODB.Recordset
+        Dim rs As ADODB.Recordset 'レコード検索するADODB.Recordsetオブジェクト
+        rs = New ADODB.Recordset
         ' ORDER BY 季節ID fixes the row order shown. AllowSorting is turned off below, so the user
         ' cannot change it.
-        cn.Open("SELECT * FROM Te季節 ORDER BY 季節ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
+        rs.Open("SELECT * FROM Te季節 ORDER BY 季節ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
         ' The EOF test keeps MoveFirst off an empty table. With no rows the grid is still bound,
         ' to an empty table.
-        If cn.EOF Then ' 開けなかったときも、ここで抜けます
+        If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
             Dim n As Integer = 0
-            cn.MoveFirst()
-            While cn.EOF = False
-                If Not IsDBNull(cn.Fields("季節").Value) Then
-                    sKisetuID = cn.Fields("季節ID").Value
-                    sKisetu = cn.Fields("季節").Value
+            rs.MoveFirst()
+            While rs.EOF = False
+                If Not IsDBNull(rs.Fields("季節").Value) Then
+                    sKisetuID = rs.Fields("季節ID").Value
+                    sKisetu = rs.Fields("季節").Value
                     dtable.Rows.Add(New Object() {sKisetuID, sKisetu})
                     n = n + 1
                 End If
-                cn.MoveNext()
+                rs.MoveNext()
             End While
         End If
         ' The recordset is closed before the connection it was opened on.
-        cn.Close()
+        rs.Close()
         MyConnection.Close()
-        cn = Nothing
+        rs = Nothing
         MyConnection = Nothing
         'テーブル・スタイルの設定
         tsGrid.MappingName = "Te季節"        'データテーブル名
@@ -404,27 +404,27 @@ Partial Public Class Form7
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
         MyConnection.Open(strCon)
-        Dim cn As ADODB.Recordset 'レコード検索するADODB.Recordsetオブジェクト
-        cn = New ADODB.Recordset
+        Dim rs As ADODB.Recordset 'レコード検索するADODB.Recordsetオブジェクト
+        rs = New ADODB.Recordset
         ' Rows are shown in 項目ID order. AllowSorting is off below.
-        cn.Open("SELECT * FROM Te項目 ORDER BY 項目ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
-        If cn.EOF Then ' 開けなかったときも、ここで抜けます
+        rs.Open("SELECT * FROM Te項目 ORDER BY 項目ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
+        If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
             Dim n As Integer = 0
-            cn.MoveFirst()
-            While cn.EOF = False
-                If Not IsDBNull(cn.Fields("項目").Value) Then
-                    sKomokuID = cn.Fields("項目ID").Value
-                    sKomoku = cn.Fields("項目").Value
+            rs.MoveFirst()
+            While rs.EOF = False
+                If Not IsDBNull(rs.Fields("項目").Value) Then
+                    sKomokuID = rs.Fields("項目ID").Value
+                    sKomoku = rs.Fields("項目").Value
                     dtable.Rows.Add(New Object() {sKomokuID, sKomoku})
                     n = n + 1
                 End If
-                cn.MoveNext()
+                rs.MoveNext()
             End While
         End If
-        cn.Close()
+        rs.Close()
         MyConnection.Close()
-        cn = Nothing
+        rs = Nothing
         MyConnection = Nothing
         'テーブル・スタイルの設定
         tsGrid.MappingName = "Te項目"        'データテーブル名
@@ -545,27 +545,27 @@ Partial Public Class Form7
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
         MyConnection.Open(strCon)
-        Dim cn As ADODB.Recordset 'レコード検索するADODB.Recordsetオブジェクト
-        cn = New ADODB.Recordset
+        Dim rs As ADODB.Recordset 'レコード検索するADODB.Recordsetオブジェクト
+        rs = New ADODB.Recordset
         ' Rows are shown in 区分ID order. AllowSorting is off below.
-        cn.Open("SELECT * FROM Te区分 ORDER BY 区分ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
-        If cn.EOF Then ' 開けなかったときも、ここで抜けます
+        rs.Open("SELECT * FROM Te区分 ORDER BY 区分ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
+        If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
             Dim n As Integer = 0
-            cn.MoveFirst()
-            While cn.EOF = False
-                If Not IsDBNull(cn.Fields("区分").Value) Then
-                    sKubunID = cn.Fields("区分ID").Value
-                    sKubun = cn.Fields("区分").Value
+            rs.MoveFirst()
+            While rs.EOF = False
+                If Not IsDBNull(rs.Fields("区分").Value) Then
+                    sKubunID = rs.Fields("区分ID").Value
+                    sKubun = rs.Fields("区分").Value
                     dtable.Rows.Add(New Object() {sKubunID, sKubun})
                     n = n + 1
                 End If
-                cn.MoveNext()
+                rs.MoveNext()
             End While
         End If
-        cn.Close()
+        rs.Close()
         MyConnection.Close()
-        cn = Nothing
+        rs = Nothing
         MyConnection = Nothing
         'テーブル・スタイルの設定
         tsGrid.MappingName = "Te区分"        'データテーブル名

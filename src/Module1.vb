@@ -295,7 +295,7 @@ Module Module1
 
         Dim icolumn As Integer
         Dim Co As Integer
-        Dim myDay As Integer
+        Dim myJuNo As Integer
 
         ' Only rows still marked Ch are queued. The search marks every row it copies.
         moSQL1 = "SELECT * FROM Te俳句Copy WHERE Ch = " & True & " ORDER BY 俳句ID"
@@ -314,9 +314,9 @@ Module Module1
         If Not rs2.EOF() Then
             rs2.MoveLast()
 
-            myDay = rs2.Fields("JuNo").Value
+            myJuNo = rs2.Fields("JuNo").Value
         Else
-            myDay = 0
+            myJuNo = 0
         End If
 
         If rs.EOF() Then ' 開けなかったときも、ここで抜けます
@@ -327,7 +327,7 @@ Module Module1
             While Not rs.EOF()
 
                 rs2.AddNew()
-                myDay = myDay + 1
+                myJuNo = myJuNo + 1
 
                 ' Columns are copied by position, then JuNo and Ch are overwritten, so Te俳句印刷 must
                 ' begin with the same columns as Te俳句Copy.
@@ -337,7 +337,7 @@ Module Module1
 
                 Next
 
-                rs2.Fields("JuNo").Value = myDay
+                rs2.Fields("JuNo").Value = myJuNo
                 rs2.Fields("Ch").Value = True
 
                 rs2.Update()
