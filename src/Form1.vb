@@ -195,9 +195,8 @@ Public Class Form1
         Dim moRe As New ADODB.Recordset
         Dim moSQL As String
         moSQL = "SELECT * FROM Te文字"
-        ' Cursor type 2 is adOpenDynamic and lock type -1 is adLockUnspecified. Only the first row
-        ' is read.
-        moRe.Open(moSQL, moCon, 2, -1)
+        ' Only the first row is read.
+        moRe.Open(moSQL, moCon, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockUnspecified)
         If Not moRe.EOF Then
             moRe.MoveFirst()
             moRe.MoveFirst()

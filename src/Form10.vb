@@ -730,7 +730,7 @@ Public Class Form10
         'Bitmapオブジェクトのデバイスコンテキストを取得
         winHdcDest = memoryGraphics.GetHdc()
         'Bitmapに画像をコピーする
-        BitBlt(winHdcDest, 0, 0, ClientRectangle.Width, ClientRectangle.Height, winHdcSrc, 208, 10, &HCC0020)
+        BitBlt(winHdcDest, 0, 0, ClientRectangle.Width, ClientRectangle.Height, winHdcSrc, 208, 10, CopyPixelOperation.SourceCopy)
         'デバイスコンテキストを解放する
         myGr.ReleaseHdc(winHdcSrc)
         memoryGraphics.ReleaseHdc(winHdcDest)

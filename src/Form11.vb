@@ -52,7 +52,7 @@ Public Class Form11
 
         If myS = 1 Then
             ' 印刷の文字は InCh = True の Te文字 の行
-            rsX.Open("SELECT * FROM Te文字 ORDER BY SeNo", cnX, 2, -1)
+            rsX.Open("SELECT * FROM Te文字 ORDER BY SeNo", cnX, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockUnspecified)
             Do Until rsX.EOF
                 If rsX.Fields("InCh").Value = True Then
                     myHaiku = rsX.Fields("InHaiku").Value
@@ -66,7 +66,7 @@ Public Class Form11
             rsX.Close()
 
             ' 印刷するのは Ch の付いた句、JuNo の順
-            rsX.Open("SELECT * FROM Te俳句印刷 ORDER BY JuNo", cnX, 2, -1)
+            rsX.Open("SELECT * FROM Te俳句印刷 ORDER BY JuNo", cnX, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockUnspecified)
             If rsX.EOF Then ' 開けなかったときも、ここで抜けます
             Else
                 Do Until rsX.EOF
@@ -81,7 +81,7 @@ Public Class Form11
 
         ElseIf myS = 4 Then
             ' 短冊の画像は Form14 が TeMemo に書いた五つ
-            rsX.Open("SELECT * FROM TeMemo ORDER BY SeNo", cnX, 2, -1)
+            rsX.Open("SELECT * FROM TeMemo ORDER BY SeNo", cnX, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockUnspecified)
             For intW = 0 To 4
                 If IsDBNull(rsX.Fields("ImNam").Value) = False Then
                     myIm(intW) = FromFile(rsX.Fields("ImNam").Value)
@@ -90,7 +90,7 @@ Public Class Form11
             Next
             rsX.Close()
 
-            rsX.Open("SELECT * FROM Te俳句 WHERE 選択 = True ORDER BY 俳句ID", cnX, 2, -1)
+            rsX.Open("SELECT * FROM Te俳句 WHERE 選択 = True ORDER BY 俳句ID", cnX, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockUnspecified)
             If rsX.EOF Then ' 開けなかったときも、ここで抜けます
             Else
                 Do Until rsX.EOF

@@ -65,9 +65,7 @@ Partial Public Class Form7
             Dim fPos2 As Single = 0
             '縦書描画パラメータのセット
             Dim fsfEx As New StringFormat
-            ' FormatFlags 2 is StringFormatFlags.DirectionVertical, which lays the string out top
-            ' to bottom; with 0 the same call would draw one horizontal line.
-            fsfEx.FormatFlags = 2
+            fsfEx.FormatFlags = StringFormatFlags.DirectionVertical
             '縦書描画を実行
             g.DrawString(txS1, ftEx, brEx, fPos1, fPos2, fsfEx)
 
@@ -107,7 +105,7 @@ Partial Public Class Form7
         ButtonBaB.Refresh()
         '縦書描画パラメータのセット
         Dim fsfEx As New StringFormat
-        fsfEx.FormatFlags = 2 '縦書描画を実行
+        fsfEx.FormatFlags = StringFormatFlags.DirectionVertical '縦書描画を実行
 
         ' The arguments run x then y, so fPos2 is x and fPos1 is y: the poem starts 24 pixels from
         ' the left and 19 down.
@@ -146,7 +144,7 @@ Partial Public Class Form7
 
         '縦書描画パラメータのセット
         Dim fsfEx As New StringFormat
-        fsfEx.FormatFlags = 2 '縦書描画を実行
+        fsfEx.FormatFlags = StringFormatFlags.DirectionVertical '縦書描画を実行
 
 
         g.DrawString(txS1, ftEx, brEx, fPos1, fPos2, fsfEx)
@@ -183,7 +181,7 @@ Partial Public Class Form7
 
         '縦書描画パラメータのセット
         Dim fsfEx As New StringFormat
-        fsfEx.FormatFlags = 2 '縦書描画を実行
+        fsfEx.FormatFlags = StringFormatFlags.DirectionVertical '縦書描画を実行
 
 
         g.DrawString(txS1, ftEx, brEx, fPos1, fPos2, fsfEx)
@@ -217,7 +215,7 @@ Partial Public Class Form7
         Dim fPos2 As Single = 2
         '縦書描画パラメータのセット
         Dim fsfEx As New StringFormat
-        fsfEx.FormatFlags = 2 '縦書描画を実行
+        fsfEx.FormatFlags = StringFormatFlags.DirectionVertical '縦書描画を実行
         g.DrawString(txS1, ftEx, brEx, fPos1, fPos2, fsfEx)
         'オブジェクトの破棄
         ftEx.Dispose()

@@ -212,10 +212,9 @@ Module Module1
 
         sql2F = "SELECT * FROM Te俳句Copy"
 
-        ' Cursor type 2 is dynamic. Lock type 3 is optimistic, which rs needs for AddNew and
-        ' Update.
-        MyRe.Open(moSQL2, MyCn, 2, -1)
-        rs.Open(sql2F, MyCn, 2, 3)
+        ' rs needs the optimistic lock for AddNew and Update.
+        MyRe.Open(moSQL2, MyCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockUnspecified)
+        rs.Open(sql2F, MyCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
 
         If MyRe.EOF() Then ' 開けなかったときも、ここで抜けます
@@ -306,8 +305,8 @@ Module Module1
         rs = New ADODB.Recordset
         rs2 = New ADODB.Recordset
 
-        rs.Open(moSQL1, MyCn, 2, -1)
-        rs2.Open(sql2, MyCn, 2, 3)
+        rs.Open(moSQL1, MyCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockUnspecified)
+        rs2.Open(sql2, MyCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
         ' JuNo continues from the last existing number in JuNo order. With a last JuNo of 5 and
         ' three marked rows, the new rows get 6, 7 and 8. An empty table starts at 1.
@@ -378,8 +377,8 @@ Module Module1
         MyRe = New ADODB.Recordset
         rs = New ADODB.Recordset
 
-        MyRe.Open(moSQL1, MyCn, 2, -1)
-        rs.Open(sql2, MyCn, 2, 3)
+        MyRe.Open(moSQL1, MyCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockUnspecified)
+        rs.Open(sql2, MyCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
 
         If MyRe.EOF() Then ' 開けなかったときも、ここで抜けます
@@ -447,8 +446,8 @@ Module Module1
 
             Msg1 = MsgBox("修正又は表示の為にした選択を、解除します。いいですか ！", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation, " 選択の解除")
 
-            ' 6 is the Yes answer. DefaultButton2 makes No the default, so pressing Enter cancels.
-            If Msg1 = 6 Then
+            ' DefaultButton2 makes No the default, so pressing Enter cancels.
+            If Msg1 = MsgBoxResult.Yes Then
 
                 MyCn = New ADODB.Connection
                 MyCn.Open(strCon)
@@ -456,7 +455,7 @@ Module Module1
 
                 moSQL1 = "SELECT * FROM Te俳句 WHERE 選択 = " & True
 
-                MyRe.Open(moSQL1, MyCn, 2, 3)
+                MyRe.Open(moSQL1, MyCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
 
                 If MyRe.EOF() Then ' 開けなかったときも、ここで抜けます
@@ -488,7 +487,7 @@ Module Module1
 
             Msg1 = MsgBox("印刷の為にした記録を削除します。いいですか ！", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation, " 印刷記録の削除")
 
-            If Msg1 = 6 Then
+            If Msg1 = MsgBoxResult.Yes Then
                 MyCn = New ADODB.Connection
                 MyCn.Open(strCon)
 
@@ -524,7 +523,7 @@ Module Module1
 
         moSQL1 = "SELECT * FROM TeHelpCh WHERE SeNo = " & Fo
 
-        MyRe.Open(moSQL1, MyCn, 2, 3)
+        MyRe.Open(moSQL1, MyCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
 
         ' With no row for Fo, HeCh keeps its previous value.
