@@ -74,14 +74,13 @@ Public Class Form1
     Private Sub DrawVerticalStringHa(ByVal myLa As Label, ByVal strNam As String)
         On Error Resume Next
         Dim g As Graphics = myLa.CreateGraphics
-        Dim text As String = strNam
         Dim font As New Font(foNamA, 20.25!)
         Dim brush As New SolidBrush(Color.Black)
         Dim x As Single = 0.0F
         Dim y As Single = 0.0F
         Dim myFormat As New StringFormat
         myFormat.FormatFlags = StringFormatFlags.DirectionVertical
-        g.DrawString(text, font, brush, x, y, myFormat)
+        g.DrawString(strNam, font, brush, x, y, myFormat)
         myFormat.Dispose()
         font.Dispose()
         brush.Dispose()
@@ -199,7 +198,6 @@ Public Class Form1
         moRe.Open(moSQL, moCon, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockUnspecified)
         If Not moRe.EOF Then
             moRe.MoveFirst()
-            moRe.MoveFirst()
             If Not IsDBNull(moRe.Fields("Hyoudai").Value) And Not moRe.Fields("Hyoudai").Value = "" Then
                 Me.Label1.Text = moRe.Fields("Hyoudai").Value
             End If
@@ -295,7 +293,6 @@ Public Class Form1
     Private Sub myAnClos()
         On Error Resume Next
         If Not Me.RadioHelp.Checked Then HeCh = 0 : myFoHyo.Visible = False
-        Exit Sub
     End Sub
     ''' <summary>
     ''' intNo is Z + 100. For example, the form itself passes 1 and gets 101, PictureBox1 gives 102,

@@ -24,18 +24,6 @@ Public Class Form10
     Private meL As Integer
     Private EX As Integer
     Private EY As Integer
-    Private FoX As Integer
-    Private FoY As Integer
-    Private isMouseDown As Boolean
-    Private myX As Integer
-    Private myY As Integer
-    Private PxA As Integer
-    Private PyA As Integer
-    Private PxB As Integer
-    Private PyB As Integer
-    Private Ch As Byte
-    Private MyText As System.Windows.Forms.TextBox
-    Private myGrup As System.Windows.Forms.Label
 
     Public Sub New()
         MyBase.New()
@@ -328,7 +316,7 @@ Public Class Form10
     Private Sub myDtHozon(ByVal Z As Byte)
         On Error Resume Next
         Dim strSQL, myStr As String
-        Dim myCnt, myNum, myMax As Integer
+        Dim myCnt, myMax As Integer
         Dim myData As New ADODB.Connection
         Dim myRC, myRCCopy As ADODB.Recordset
 
@@ -522,20 +510,13 @@ Public Class Form10
 
     Private Sub myFontDialogAA(ByVal Z As Byte)
         On Error Resume Next
-        Dim myLab As Label
-        Dim myFD As FontDialog
         Dim myTB As TextBox
-        Dim myStr As String
-        Dim myColo As System.Drawing.Color
         If Z = 1 Then
             myTB = TextBox1
-            myLab = Label1
         ElseIf Z = 2 Then
             myTB = TextBox2
-            myLab = Label2
         ElseIf Z = 3 Then
             myTB = TextBox3
-            myLab = Label3
         End If
 
         With FontDialog1
@@ -547,8 +528,6 @@ Public Class Form10
             If .ShowDialog() = DialogResult.OK Then
                 myTB.Font = .Font
                 myTB.ForeColor = .Color
-                myColo = .Color
-                myStr = myColo.Name
             End If
         End With
         ' The vertical labels take font and colour from the text boxes, so the dialog always edits
@@ -583,7 +562,6 @@ Public Class Form10
 
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
         Dim myCh As Byte
-        Dim myDL As OpenFileDialog
 
         myCh = CByte(ComboBox3.SelectedIndex)
         ComboBox3.ForeColor = Color.Red
@@ -609,8 +587,7 @@ Public Class Form10
                 Call SaizChosei()
 
             Case 3
-                myDL = OpenFileDialog1
-                With myDL
+                With OpenFileDialog1
                     'ファイルが存在しない場合に警告する
                     .CheckFileExists = True
                     '前回、ダイアログボックスで選択したディレクトリを記憶する
@@ -722,7 +699,7 @@ Public Class Form10
         ' The bitmap is the panel size plus 2. Panel1.Size serves both layouts because Panel3 has
         ' the same size.
         If memoryImage IsNot Nothing Then memoryImage.Dispose()
-        memoryImage = New Bitmap(CInt(myRe.Width + 2), CInt(myRe.Height + 2), myGr)
+        memoryImage = New Bitmap(myRe.Width + 2, myRe.Height + 2, myGr)
         'Bitmapオブジェクトに関連付けられたGraphicsオブジェクトを作成
         memoryGraphics = Graphics.FromImage(memoryImage)
         '画面のデバイスコンテキストを取得
@@ -806,12 +783,12 @@ Public Class Form10
                 ' Panel4.Controls indexes 0 to 4 are PictureBox3, 4, 5, 6, 7, both in designer add
                 ' order. SyaSinKokan reads both by the same index, which keeps each path label
                 ' paired with its thumbnail.
-                CType(Panel5.Controls(CInt(myCnt)), System.Windows.Forms.Control).Text = myFI
+                Panel5.Controls(myCnt).Text = myFI
 
                 myImag = FromFile(myFI)
                 myHe = myImag.Height
                 myWa = myImag.Width
-                myPictureBox = CType(Panel4.Controls(CInt(myCnt)), PictureBox)
+                myPictureBox = CType(Panel4.Controls(myCnt), PictureBox)
                 ' 前回の調整を戻して、130 x 130 の枠から始めます。
                 myPictureBox.Left -= CInt((130 - myPictureBox.Width) / 2)
                 myPictureBox.Top -= CInt((130 - myPictureBox.Height) / 2)
@@ -850,13 +827,13 @@ Public Class Form10
         ' Z is the thumbnail index 0 to 4, passed by PictureBox3 to PictureBox7 in that order. The
         ' image goes to the active layout, and the path label is updated with it so that myDtHozon
         ' stores the swap.
-        myPictureBox = CType(Panel4.Controls(CInt(Z)), PictureBox)
+        myPictureBox = CType(Panel4.Controls(Z), PictureBox)
         If RadioButton1.Checked = False Then
             PictureBox1.Image = myPictureBox.Image
-            LaImNameA.Text = Panel5.Controls(CInt(Z)).Text
+            LaImNameA.Text = Panel5.Controls(Z).Text
         Else
             PictureBox2.Image = myPictureBox.Image
-            LaImNameB.Text = Panel5.Controls(CInt(Z)).Text
+            LaImNameB.Text = Panel5.Controls(Z).Text
         End If
     End Sub
 

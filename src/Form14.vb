@@ -317,11 +317,9 @@ Partial Class Form14
     End Sub
 
     Private Sub myPictureBoxClick(ByVal Z As Byte)
-        Dim X As OpenFileDialog
         Dim imX As PictureBox
         Dim laX As Label
-        X = OpenFileDialog1
-        With X
+        With OpenFileDialog1
             .CheckFileExists = True
             .InitialDirectory = moPath & "\Tanzaku\"
             .Filter =
@@ -351,7 +349,6 @@ Partial Class Form14
                 End If
             End If
         End With
-        X = Nothing
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click

@@ -613,9 +613,7 @@ Partial Public Class Form2
 
         ' A row of -1 (header or empty area) is ignored. Column 0 of the grid holds the haiku ID.
         If row >= 0 Then
-            Dim HaNo As String
-            HaNo = CStr(DataGrid1(row, 0))
-            HaikuYomikomi(CInt(HaNo))
+            HaikuYomikomi(CInt(DataGrid1(row, 0)))
         End If
 
     End Sub
@@ -651,7 +649,7 @@ Partial Public Class Form2
             ' no gap.
             Dim k As Byte
             For k = 0 To 3
-                DrawVerticalStringID(k + 1, CStr(Panel3.Controls(k).Text))
+                DrawVerticalStringID(k + 1, Panel3.Controls(k).Text)
             Next
         Else
             RadioHelp.Checked = False

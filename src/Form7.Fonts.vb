@@ -56,11 +56,9 @@ Partial Public Class Form7
 		Else
 			Exit Sub
 		End If
-		Dim Cn_Str As String
 		Dim cn As ADODB.Connection
-		Cn_Str = strCon
 		cn = New ADODB.Connection
-		cn.Open(Cn_Str)
+		cn.Open(strCon)
 
 		rec = New ADODB.Recordset
 		strSql = "SELECT * FROM Te文字"
@@ -148,10 +146,8 @@ Partial Public Class Form7
 			GroupBox3.Controls.Item(X + 5).Text = 0
 			' The first five GroupBox1 controls are cast to RadioButton; any other control type
 			' there raises an error that is skipped.
-			With GroupBox1.Controls.Item(X) '大きさラジオボタン
-				CType(GroupBox1.Controls.Item(X), RadioButton).Checked = False
-				GroupBox1.Enabled = False
-			End With
+			CType(GroupBox1.Controls.Item(X), RadioButton).Checked = False '大きさラジオボタン
+			GroupBox1.Enabled = False
 		Next X
 		ComboBox1.Text = " 文字設定表示"
 		TextA.Focus()
@@ -205,13 +201,11 @@ Partial Public Class Form7
                 Next X
         End Select
 
-        Dim Cn_Str As String
         Dim cn As ADODB.Connection
         Dim rec As ADODB.Recordset
 
-        Cn_Str = strCon
         cn = New ADODB.Connection
-        cn.Open(Cn_Str)
+        cn.Open(strCon)
 
         rec = New ADODB.Recordset
         rec.Open(strSql, cn, ADODB.CursorTypeEnum.adOpenDynamic)
@@ -270,13 +264,11 @@ Partial Public Class Form7
         Dim MO As Label
         Dim strSql As String
 
-        Dim Cn_Str As String
         Dim cn As ADODB.Connection
         Dim rec As ADODB.Recordset
 
-        Cn_Str = strCon
         cn = New ADODB.Connection
-        cn.Open(Cn_Str)
+        cn.Open(strCon)
 
         rec = New ADODB.Recordset
         strSql = "SELECT * FROM Te文字 ORDER BY SeNo"
@@ -397,15 +389,13 @@ Partial Public Class Form7
     End Sub
     Private Sub TextHyodai_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextHyodai.LostFocus
         On Error Resume Next
-        Dim Cn_Str As String
         Dim cn As ADODB.Connection
         Dim rec As ADODB.Recordset
         Dim strSql As String
         ' Empty text leaves the stored value unchanged. The title is kept only in the first row.
         If TextHyodai.Text.Length > 0 Then
-            Cn_Str = strCon
             cn = New ADODB.Connection
-            cn.Open(Cn_Str)
+            cn.Open(strCon)
             strSql = "SELECT * FROM Te文字"
             rec = New ADODB.Recordset
             rec.Open(strSql, cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -423,15 +413,13 @@ Partial Public Class Form7
     End Sub
     Private Sub TextUzer_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextUzer.LostFocus
         On Error Resume Next
-        Dim Cn_Str As String
         Dim cn As ADODB.Connection
         Dim rec As ADODB.Recordset
         Dim strSql As String
         ' Empty text leaves the stored name unchanged. The name is kept only in the first row.
         If TextUzer.Text.Length > 0 Then
-            Cn_Str = strCon
             cn = New ADODB.Connection
-            cn.Open(Cn_Str)
+            cn.Open(strCon)
             strSql = "SELECT * FROM Te文字"
             rec = New ADODB.Recordset
             rec.Open(strSql, cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
