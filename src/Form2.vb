@@ -27,7 +27,6 @@ Partial Public Class Form2
         On Error Resume Next
         Dim g As Graphics
         Dim f As Font
-        Dim strFContent As String
         Dim b As SolidBrush
         Dim myFormat As StringFormat
         Select Case Z
@@ -47,8 +46,6 @@ Partial Public Class Form2
                 Label4.Refresh()
                 g = Label4.CreateGraphics
         End Select
-        '描画する文字列
-        strFContent = strNam
         '文字列を描画するときに使うフォントオブジェクトを作成する
         f = New Font(foNamD, foSaD)
         '文字列を作成するときに使うブラシオブジェクトを作成する
@@ -61,7 +58,7 @@ Partial Public Class Form2
         ' left.
         myFormat.FormatFlags = StringFormatFlags.DirectionVertical
         ' The origin 0,0 is the label's top-left corner in pixels.
-        g.DrawString(strFContent, f, b, x, y, myFormat)
+        g.DrawString(strNam, f, b, x, y, myFormat)
         'リソースを解放する
         f.Dispose()
         b.Dispose()
@@ -71,14 +68,11 @@ Partial Public Class Form2
         On Error Resume Next
         Dim g As Graphics
         Dim f As Font
-        Dim strFContent As String
         Dim b As SolidBrush
         Dim myFormat As StringFormat
         'ButtonBaのCreateGraphicsメソッドを呼び出し、
         ' Graphicsオブジェクトを取得する
         g = ButtonBa.CreateGraphics()
-        '描画する文字列
-        strFContent = TeMoji.Text
         '文字列を描画するときに使うフォントオブジェクトを作成する
         f = New Font(foNamA, foSaA)
         '文字列を作成するときに使うブラシオブジェクトを作成する
@@ -94,7 +88,7 @@ Partial Public Class Form2
         '縦書きの形式にフォーマット
         myFormat = New StringFormat
         myFormat.FormatFlags = StringFormatFlags.DirectionVertical
-        g.DrawString(strFContent, f, b, x, y, myFormat)
+        g.DrawString(TeMoji.Text, f, b, x, y, myFormat)
         'リソースを解放する
         f.Dispose()
         b.Dispose()
@@ -113,11 +107,10 @@ Partial Public Class Form2
         Dim aCONNECTION As Connection
         Dim aDSET1 As New DataSet("HaHyoj")
         Dim aDTBLE1 As DataTable = aDSET1.Tables.Add("Te俳句")
-        Dim aCOLUMN As DataColumn
         Dim aiHaS As Long
         Dim asHaK As String
-        aCOLUMN = aDTBLE1.Columns.Add("No", Type.GetType("System.Int32"))
-        aCOLUMN = aDTBLE1.Columns.Add("俳句", Type.GetType("System.String"))
+        aDTBLE1.Columns.Add("No", Type.GetType("System.Int32"))
+        aDTBLE1.Columns.Add("俳句", Type.GetType("System.String"))
 
         aCONNECTION = New Connection
         aCONNECTION.Open(strCon)
@@ -210,11 +203,10 @@ Partial Public Class Form2
         Dim aCONNECTION As Connection
         Dim aDSET1 As New DataSet("HaHyoj")
         Dim aDTBLE1 As DataTable = aDSET1.Tables.Add("Te俳句")
-        Dim aCOLUMN As DataColumn
         Dim aiHaS As Long
         Dim asHaK As String
-        aCOLUMN = aDTBLE1.Columns.Add("No", Type.GetType("System.Int32"))
-        aCOLUMN = aDTBLE1.Columns.Add("俳句", Type.GetType("System.String"))
+        aDTBLE1.Columns.Add("No", Type.GetType("System.Int32"))
+        aDTBLE1.Columns.Add("俳句", Type.GetType("System.String"))
 
         aCONNECTION = New Connection
         aCONNECTION.Open(strCon)
@@ -257,7 +249,6 @@ Partial Public Class Form2
         Dim aRst As Recordset
         Dim aDSet1 As DataSet
         Dim aDTBle1 As DataTable
-        Dim aCOLUMN As DataColumn
         Dim aiHaS As Long
         Dim asHaK As String
         'SQL文の分けて書くこと前半文は一つのSQL変数に入れ、条件項目は変数をSQL
@@ -300,8 +291,8 @@ Partial Public Class Form2
 
         aDSet1 = New DataSet("HaHyoj")
         aDTBle1 = aDSet1.Tables.Add("Te俳句")
-        aCOLUMN = aDTBle1.Columns.Add("No", Type.GetType("System.Int32"))
-        aCOLUMN = aDTBle1.Columns.Add("俳句", Type.GetType("System.String"))
+        aDTBle1.Columns.Add("No", Type.GetType("System.Int32"))
+        aDTBle1.Columns.Add("俳句", Type.GetType("System.String"))
         aConn = New Connection
         aConn.Open(strCon)
         aRst = New Recordset
@@ -339,11 +330,10 @@ Partial Public Class Form2
         Dim aConnection As Connection
         Dim aDSET1 As New DataSet("KiHyoj")
         Dim aDTBLE1 As DataTable = aDSET1.Tables.Add("Te季節")
-        Dim aCOLUMN As DataColumn
         Dim aiKiS As Byte
         Dim asKiS As String
-        aCOLUMN = aDTBLE1.Columns.Add("ID", Type.GetType("System.Int32"))
-        aCOLUMN = aDTBLE1.Columns.Add("季節", Type.GetType("System.String"))
+        aDTBLE1.Columns.Add("ID", Type.GetType("System.Int32"))
+        aDTBLE1.Columns.Add("季節", Type.GetType("System.String"))
 
         aConnection = New Connection
         aConnection.Open(strCon)
@@ -353,7 +343,6 @@ Partial Public Class Form2
 
         If adoRST.EOF Then
         Else
-            Dim i As Integer = 0
             adoRST.MoveFirst()
             While Not adoRST.EOF
                 If Not IsDBNull(adoRST.Fields("季節").Value) Then
@@ -363,7 +352,6 @@ Partial Public Class Form2
                     aiKiS = adoRST.Fields("季節ID").Value
                     asKiS = adoRST.Fields("季節").Value
                     aDTBLE1.Rows.Add(New Object() {aiKiS, asKiS})
-                    i = i + 1
                 End If
                 adoRST.MoveNext()
             End While
@@ -415,11 +403,10 @@ Partial Public Class Form2
         Dim aConnection As Connection
         Dim aDSET1 As New DataSet("KoHyoj")
         Dim aDTBLE1 As DataTable = aDSET1.Tables.Add("Te項目")
-        Dim aCOLUMN As DataColumn
         Dim aiKoM As Byte
         Dim asKoM As String
-        aCOLUMN = aDTBLE1.Columns.Add("ID", Type.GetType("System.Int32"))
-        aCOLUMN = aDTBLE1.Columns.Add("項目", Type.GetType("System.String"))
+        aDTBLE1.Columns.Add("ID", Type.GetType("System.Int32"))
+        aDTBLE1.Columns.Add("項目", Type.GetType("System.String"))
 
         aConnection = New Connection
         aConnection.Open(strCon)
@@ -429,14 +416,12 @@ Partial Public Class Form2
 
         If adoRST.EOF Then
         Else
-            Dim i As Integer = 0
             adoRST.MoveFirst()
             While Not adoRST.EOF
                 If Not IsDBNull(adoRST.Fields("項目").Value) Then
                     aiKoM = adoRST.Fields("項目ID").Value
                     asKoM = adoRST.Fields("項目").Value
                     aDTBLE1.Rows.Add(New Object() {aiKoM, asKoM})
-                    i = i + 1
                 End If
                 adoRST.MoveNext()
             End While
@@ -489,11 +474,10 @@ Partial Public Class Form2
         Dim aConnection As Connection
         Dim aDSET1 As New DataSet("KuHyoj")
         Dim aDTBLE1 As DataTable = aDSET1.Tables.Add("Te区分")
-        Dim aCOLUMN As DataColumn
         Dim aiKuB As Byte
         Dim asKuB As String
-        aCOLUMN = aDTBLE1.Columns.Add("ID", Type.GetType("System.Int32"))
-        aCOLUMN = aDTBLE1.Columns.Add("区分", Type.GetType("System.String"))
+        aDTBLE1.Columns.Add("ID", Type.GetType("System.Int32"))
+        aDTBLE1.Columns.Add("区分", Type.GetType("System.String"))
 
         aConnection = New Connection
         aConnection.Open(strCon)
@@ -503,14 +487,12 @@ Partial Public Class Form2
 
         If adoRST.EOF Then
         Else
-            Dim i As Integer = 0
             adoRST.MoveFirst()
             While Not adoRST.EOF
                 If Not IsDBNull(adoRST.Fields("区分").Value) Then
                     aiKuB = adoRST.Fields("区分ID").Value
                     asKuB = adoRST.Fields("区分").Value
                     aDTBLE1.Rows.Add(New Object() {aiKuB, asKuB})
-                    i = i + 1
                 End If
                 adoRST.MoveNext()
             End While
@@ -563,11 +545,10 @@ Partial Public Class Form2
         Dim aConnection As Connection
         Dim aDSET1 As New DataSet("SaHyoj")
         Dim aDTBLE1 As DataTable = aDSET1.Tables.Add("Te作者")
-        Dim aCOLUMN As DataColumn
         Dim aiSaK As Byte
         Dim asSaK As String
-        aCOLUMN = aDTBLE1.Columns.Add("ID", Type.GetType("System.Int32"))
-        aCOLUMN = aDTBLE1.Columns.Add("作者", Type.GetType("System.String"))
+        aDTBLE1.Columns.Add("ID", Type.GetType("System.Int32"))
+        aDTBLE1.Columns.Add("作者", Type.GetType("System.String"))
 
         aConnection = New Connection
         aConnection.Open(strCon)
@@ -577,14 +558,12 @@ Partial Public Class Form2
 
         If adoRST.EOF Then
         Else
-            Dim i As Integer = 0
             adoRST.MoveFirst()
             While Not adoRST.EOF
                 If Not IsDBNull(adoRST.Fields("作者").Value) Then
                     aiSaK = adoRST.Fields("作者ID").Value
                     asSaK = adoRST.Fields("作者").Value
                     aDTBLE1.Rows.Add(New Object() {aiSaK, asSaK})
-                    i = i + 1
                 End If
                 adoRST.MoveNext()
             End While

@@ -21,11 +21,10 @@ Public Class Form3
         Dim aCONNECTION As Connection
         Dim aDSET1 As New DataSet("InHyoj")
         Dim aDTBLE1 As DataTable = aDSET1.Tables.Add("Te俳句印刷")
-        Dim aCOLUMN As DataColumn
-        aCOLUMN = aDTBLE1.Columns.Add("No", Type.GetType("System.Int32"))
-        aCOLUMN = aDTBLE1.Columns.Add("俳句", Type.GetType("System.String"))
-        aCOLUMN = aDTBLE1.Columns.Add("作者", Type.GetType("System.String"))
-        aCOLUMN = aDTBLE1.Columns.Add("印刷", Type.GetType("System.String"))
+        aDTBLE1.Columns.Add("No", Type.GetType("System.Int32"))
+        aDTBLE1.Columns.Add("俳句", Type.GetType("System.String"))
+        aDTBLE1.Columns.Add("作者", Type.GetType("System.String"))
+        aDTBLE1.Columns.Add("印刷", Type.GetType("System.String"))
 
         aCONNECTION = New Connection
         aCONNECTION.Open(strCon)

@@ -53,9 +53,6 @@ Partial Public Class Form7
                     stUbuff = "芭　蕉"
             End Select
 
-            'ラベルの文字のセット
-            Dim txS1 As String = stUbuff
-
             'フォントアイテムとブラシアイテムの作成
             Dim ftEx As Font = New Font(foN, foS)
             ' foS is taken in points, the default unit of Font(name, size).
@@ -67,7 +64,7 @@ Partial Public Class Form7
             Dim fsfEx As New StringFormat
             fsfEx.FormatFlags = StringFormatFlags.DirectionVertical
             '縦書描画を実行
-            g.DrawString(txS1, ftEx, brEx, fPos1, fPos2, fsfEx)
+            g.DrawString(stUbuff, ftEx, brEx, fPos1, fPos2, fsfEx)
 
             'オブジェクトの破棄
             ftEx.Dispose()
@@ -245,8 +242,8 @@ Partial Public Class Form7
         '連想配列データセットを作る「ＬａＨｙｏ」
         Dim ds As New DataSet("KiHyoj")
         Dim dtable As DataTable = ds.Tables.Add("Te季節")
-        Dim dcol As DataColumn = dtable.Columns.Add("ID", Type.GetType("System.Int32"))
-        dcol = dtable.Columns.Add("季節", Type.GetType("System.String"))
+        dtable.Columns.Add("ID", Type.GetType("System.Int32"))
+        dtable.Columns.Add("季節", Type.GetType("System.String"))
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
         MyConnection.Open(strCon)
@@ -259,14 +256,12 @@ Partial Public Class Form7
         ' to an empty table.
         If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
-            Dim n As Integer = 0
             rs.MoveFirst()
             While rs.EOF = False
                 If Not IsDBNull(rs.Fields("季節").Value) Then
                     sKisetuID = rs.Fields("季節ID").Value
                     sKisetu = rs.Fields("季節").Value
                     dtable.Rows.Add(New Object() {sKisetuID, sKisetu})
-                    n = n + 1
                 End If
                 rs.MoveNext()
             End While
@@ -340,8 +335,8 @@ Partial Public Class Form7
         '連想配列データセットを作る「ＬａＨｙｏ」
         Dim ds As New DataSet("KiHyoj")
         Dim dtable As DataTable = ds.Tables.Add("Te季節")
-        Dim dcol As DataColumn = dtable.Columns.Add("ID", Type.GetType("System.Int32"))
-        dcol = dtable.Columns.Add("季節", Type.GetType("System.String"))
+        dtable.Columns.Add("ID", Type.GetType("System.Int32"))
+        dtable.Columns.Add("季節", Type.GetType("System.String"))
 
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
@@ -355,7 +350,6 @@ Partial Public Class Form7
         Dim sKisetu As String
         If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
-            Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての
 
@@ -363,7 +357,6 @@ Partial Public Class Form7
                     sKisetuID = rs.Fields("季節ID").Value
                     sKisetu = rs.Fields("季節").Value
                     dtable.Rows.Add(New Object() {sKisetuID, sKisetu})
-                    n = n + 1
                 End If
                 rs.MoveNext()
             End While
@@ -397,8 +390,8 @@ Partial Public Class Form7
         '連想配列データセットを作る「ＬａＨｙｏ」
         Dim ds As New DataSet("KoHyoj")
         Dim dtable As DataTable = ds.Tables.Add("Te項目")
-        Dim dcol As DataColumn = dtable.Columns.Add("ID", Type.GetType("System.Int32"))
-        dcol = dtable.Columns.Add("項目", Type.GetType("System.String"))
+        dtable.Columns.Add("ID", Type.GetType("System.Int32"))
+        dtable.Columns.Add("項目", Type.GetType("System.String"))
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
         MyConnection.Open(strCon)
@@ -408,14 +401,12 @@ Partial Public Class Form7
         rs.Open("SELECT * FROM Te項目 ORDER BY 項目ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
         If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
-            Dim n As Integer = 0
             rs.MoveFirst()
             While rs.EOF = False
                 If Not IsDBNull(rs.Fields("項目").Value) Then
                     sKomokuID = rs.Fields("項目ID").Value
                     sKomoku = rs.Fields("項目").Value
                     dtable.Rows.Add(New Object() {sKomokuID, sKomoku})
-                    n = n + 1
                 End If
                 rs.MoveNext()
             End While
@@ -481,8 +472,8 @@ Partial Public Class Form7
         '連想配列データセットを作る「ＬａＨｙｏ」
         Dim ds As New DataSet("KoHyoj")
         Dim dtable As DataTable = ds.Tables.Add("Te項目")
-        Dim dcol As DataColumn = dtable.Columns.Add("ID", Type.GetType("System.Int32"))
-        dcol = dtable.Columns.Add("項目", Type.GetType("System.String"))
+        dtable.Columns.Add("ID", Type.GetType("System.Int32"))
+        dtable.Columns.Add("項目", Type.GetType("System.String"))
 
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
@@ -496,7 +487,6 @@ Partial Public Class Form7
         Dim sKomoku As String
         If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
-            Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての
 
@@ -504,7 +494,6 @@ Partial Public Class Form7
                     sKomokuID = rs.Fields("項目ID").Value
                     sKomoku = rs.Fields("項目").Value
                     dtable.Rows.Add(New Object() {sKomokuID, sKomoku})
-                    n = n + 1
                 End If
                 rs.MoveNext()
             End While
@@ -538,8 +527,8 @@ Partial Public Class Form7
         '連想配列データセットを作る「ＬａＨｙｏ」
         Dim ds As New DataSet("KuHyoj")
         Dim dtable As DataTable = ds.Tables.Add("Te区分")
-        Dim dcol As DataColumn = dtable.Columns.Add("ID", Type.GetType("System.Int32"))
-        dcol = dtable.Columns.Add("区分", Type.GetType("System.String"))
+        dtable.Columns.Add("ID", Type.GetType("System.Int32"))
+        dtable.Columns.Add("区分", Type.GetType("System.String"))
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
         MyConnection.Open(strCon)
@@ -549,14 +538,12 @@ Partial Public Class Form7
         rs.Open("SELECT * FROM Te区分 ORDER BY 区分ID", MyConnection, ADODB.CursorTypeEnum.adOpenDynamic)
         If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
-            Dim n As Integer = 0
             rs.MoveFirst()
             While rs.EOF = False
                 If Not IsDBNull(rs.Fields("区分").Value) Then
                     sKubunID = rs.Fields("区分ID").Value
                     sKubun = rs.Fields("区分").Value
                     dtable.Rows.Add(New Object() {sKubunID, sKubun})
-                    n = n + 1
                 End If
                 rs.MoveNext()
             End While
@@ -624,8 +611,8 @@ Partial Public Class Form7
         '連想配列データセットを作る「ＬａＨｙｏ」
         Dim ds As New DataSet("KuHyoj")
         Dim dtable As DataTable = ds.Tables.Add("Te区分")
-        Dim dcol As DataColumn = dtable.Columns.Add("ID", Type.GetType("System.Int32"))
-        dcol = dtable.Columns.Add("区分", Type.GetType("System.String"))
+        dtable.Columns.Add("ID", Type.GetType("System.Int32"))
+        dtable.Columns.Add("区分", Type.GetType("System.String"))
 
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
@@ -639,7 +626,6 @@ Partial Public Class Form7
         Dim sKubun As String
         If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
-            Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての
 
@@ -647,7 +633,6 @@ Partial Public Class Form7
                     sKubunID = rs.Fields("区分ID").Value
                     sKubun = rs.Fields("区分").Value
                     dtable.Rows.Add(New Object() {sKubunID, sKubun})
-                    n = n + 1
                 End If
                 rs.MoveNext()
             End While
@@ -682,8 +667,8 @@ Partial Public Class Form7
         '連想配列データセットを作る「ＬａＨｙｏ」
         Dim ds As New DataSet("SaHyoj")
         Dim dtable As DataTable = ds.Tables.Add("Te作者")
-        Dim dcol As DataColumn = dtable.Columns.Add("ID", Type.GetType("System.Int32"))
-        dcol = dtable.Columns.Add("作者", Type.GetType("System.String"))
+        dtable.Columns.Add("ID", Type.GetType("System.Int32"))
+        dtable.Columns.Add("作者", Type.GetType("System.String"))
 
         MyConnection = New ADODB.Connection
         MyConnection.Open(strCon)
@@ -694,7 +679,6 @@ Partial Public Class Form7
 
         If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
-            Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての
                 If Not IsDBNull(rs.Fields("作者").Value) Then
@@ -703,7 +687,6 @@ Partial Public Class Form7
                     sSakusya = rs.Fields("作者").Value
 
                     dtable.Rows.Add(New Object() {sSakusyaID, sSakusya})
-                    n = n + 1
                 End If
                 rs.MoveNext()
             End While
@@ -770,8 +753,8 @@ Partial Public Class Form7
         '連想配列データセットを作る「ＬａＨｙｏ」
         Dim ds As New DataSet("SaHyoj")
         Dim dtable As DataTable = ds.Tables.Add("Te作者")
-        Dim dcol As DataColumn = dtable.Columns.Add("ID", Type.GetType("System.Int32"))
-        dcol = dtable.Columns.Add("作者", Type.GetType("System.String"))
+        dtable.Columns.Add("ID", Type.GetType("System.Int32"))
+        dtable.Columns.Add("作者", Type.GetType("System.String"))
 
         Dim MyConnection As ADODB.Connection 'データベースへの接続を行なうADODB.Connectionオブジェクト
         MyConnection = New ADODB.Connection
@@ -785,7 +768,6 @@ Partial Public Class Form7
         Dim sSakusya As String
         If rs.EOF Then ' 開けなかったときも、ここで抜けます
         Else
-            Dim n As Integer = 0
             rs.MoveFirst() 'レコードの先頭へ
             While rs.EOF = False 'すべての
                 If Not IsDBNull(rs.Fields("作者").Value) Then
@@ -794,7 +776,6 @@ Partial Public Class Form7
                     sSakusya = rs.Fields("作者").Value
 
                     dtable.Rows.Add(New Object() {sSakusyaID, sSakusya})
-                    n = n + 1
                 End If
                 rs.MoveNext()
             End While
