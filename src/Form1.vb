@@ -276,7 +276,7 @@ Public Class Form1
         Timer1.Interval = 10
         Timer1.Enabled = True
     End Sub
-    Private Sub LaHelp_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LaHelp.Click
+    Private Sub LaHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LaHelp.Click
         moHelpKakunin(1, 1)
         If HeCh = 10 Then
             Me.RadioHelp.Checked = True

@@ -535,11 +535,11 @@ Public Class Form10
         Call myLabelTategaki()
     End Sub
 
-    Private Sub ComboBox1_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.GotFocus
+    Private Sub ComboBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.GotFocus
         Call myComboBoxAA()
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         Dim myCh As Byte
         myCh = CByte(ComboBox1.SelectedIndex)
         ComboBox1.ForeColor = Color.Red

@@ -619,7 +619,7 @@ Partial Public Class Form2
     End Sub
 
     '表示の限定
-    Private Sub TextBox8_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox8.LostFocus
+    Private Sub TextBox8_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox8.LostFocus
         DtGridHaikuCC(CByte(TextBox5.Text), CByte(TextBox6.Text), CByte(TextBox7.Text), CByte(TextBox8.Text))
     End Sub
 
